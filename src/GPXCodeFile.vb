@@ -1,0 +1,32 @@
+Module GPXCodeFile
+
+    ''' <summary>
+    ''' Rounds to whole feet, e.g. 100 m gives 328; Feet2Meters does not round.
+    ''' </summary>
+    Public Function Meters2Feet(ByVal m As Double) As Double
+
+        Dim flt As Double
+        flt = Math.Round(m * 3.28084)
+        Return flt
+
+    End Function
+
+    Public Function Feet2Meters(ByVal f As Double) As Double
+
+        Dim mtr As Double
+        mtr = f / 3.28084
+        Return mtr
+
+    End Function
+
+    Public Function Deg2DegMin(ByVal d As Double) As String
+
+        Dim whole_degs As Double
+        Dim min_fraction As Double
+        ' Int floors, so -1.5 gives "-2 30".
+        whole_degs = Int(d)
+        min_fraction = (d - whole_degs) * 60
+        Deg2DegMin = whole_degs & " " & min_fraction
+
+    End Function
+End Module
