@@ -48,9 +48,9 @@ Partial Public Class CGPX8
             ' order. An empty TrkPtColl gives an empty trkseg.
             gpxTrkseg = <trkseg xmlns="http://www.topografix.com/GPX/1/1">
                             <%= From c As TRKPT In data.TrkPtColl
-                                Select <trkpt lat=<%= c.Lat %> lon=<%= c.Lon %>>
+                                Select <trkpt lat=<%= c.Loc.Lat %> lon=<%= c.Loc.Lon %>>
                                            <ele><%= c.Ele %></ele>
-                                           <time><%= c.Tim %></time>
+                                           <time><%= c.Time %></time>
                                        </trkpt> %>
                         </trkseg>
             Return gpxTrkseg
@@ -58,8 +58,8 @@ Partial Public Class CGPX8
             ' This branch is the same as the one above, except that it leaves out ele.
             gpxTrkseg = <trkseg xmlns="http://www.topografix.com/GPX/1/1">
                             <%= From c As TRKPT In data.TrkPtColl
-                                Select <trkpt lat=<%= c.Lat %> lon=<%= c.Lon %>>
-                                           <time><%= c.Tim %></time>
+                                Select <trkpt lat=<%= c.Loc.Lat %> lon=<%= c.Loc.Lon %>>
+                                           <time><%= c.Time %></time>
                                        </trkpt> %>
                         </trkseg>
             Return gpxTrkseg

@@ -6,15 +6,6 @@ Imports ZalneVio.MapConverts.MapConverts
 Partial Public Class CGPX8
 
     ''' <summary>
-    ''' MINLAT/MINLON hold the positive limits and MAXLAT/MAXLON the negative ones. The
-    ''' validators reject values above MIN* or below MAX*.
-    ''' </summary>
-    Public Const MINLAT As Double = 90
-    Public Const MINLON As Double = 180
-    Public Const MAXLAT As Double = -MINLAT
-    Public Const MAXLON As Double = -MINLON
-
-    ''' <summary>
     ''' Lays out one waypoint per symbol from column valGPX.toSet of mTable, starting at
     ''' lon_dbl/lat_dbl and stepping col_dbl per column and row_dbl per row. Failed adds are
     ''' appended to log and make the result WARN.
