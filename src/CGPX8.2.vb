@@ -21,7 +21,7 @@ Partial Public Class CGPX8
         Dim colnoop As Boolean
         Dim wptError As Integer = 0
 
-        tempTrkFile = "C:\temp\LowFile" ' C:\temp may not exist.
+        tempTrkFile = IO.Path.Combine(IO.Path.GetTempPath(), "LowFile")
         metadata = ""
         Try
             gpxDoc = XDocument.Load(fname)
@@ -270,7 +270,7 @@ Partial Public Class CGPX8
                             End If
                         Case "DeLorme"
                             If xTrk.<extensions>.<delorme:color>.Count <> 0 Then
-                                tTrk.Cmt = xTrk.<extensions>.<delorme:color>.Value
+                                tTrk.Color = xTrk.<extensions>.<delorme:color>.Value
                             End If
                     End Select
                     For Each xSeg As XElement In xTrk.<trkseg>

@@ -161,7 +161,7 @@ Partial Public Class CGPX8
         End If
         'trim any white spaces
         trim_str = offset_str.Replace(" ", "")
-        If (Regex.Match(trim_str, "^-?\d{0,1}.\d{1,3}$").Success = False) Then
+        If (Regex.Match(trim_str, "^-?\d{0,1}.\d{1,6}$").Success = False) Then
             Return False
         End If
 

@@ -361,6 +361,7 @@ Partial Public Class CGPX8
                 uplimit = mColorEnd
                 defaultRow = mDefTrkColorLine
         End Select
+        If String.IsNullOrEmpty(symbol) Then Return (defaultRow)
         Dim symName As String = symbol.ToUpper
         Dim table_symName As String
         ' The bounds are Short, so row indices above 32767 cannot be used.

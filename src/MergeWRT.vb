@@ -201,7 +201,7 @@ Public Class MergeWRT
                             Dim ctr As Integer
                             For Each rtpt In rte.RteWptColl
                                 Try
-                                    pt = New TRKPT(rtpt.Lat, rtpt.Lon)
+                                    pt = New TRKPT(rtpt.Loc.Lat, rtpt.Loc.Lon)
                                     ' Elevations of 2 or less are stored as 0; for example, 1.5
                                     ' becomes 0, while 2.5 is kept and marks the track as having
                                     ' elevation.
@@ -277,11 +277,10 @@ Public Class MergeWRT
     Private Sub btnMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMerge.Click
         Dim errmsg As String = ""
         Dim msg As String = ""
-        Dim overwrite As Boolean = False
         If Not rteGPX Is Nothing Then
             For Each rte In rteGPX.rteColl
                 If existingGPX.rteColl.Contains(rte.name) Then
-                    If overwrite Then
+                    If rteOverwrite Then
                         existingGPX.rteColl.Remove(rte.name)
                         existingGPX.rteColl.Add(rte)
                         Modified += 1
@@ -301,7 +300,7 @@ Public Class MergeWRT
         If Not trkGPX Is Nothing Then
             For Each trkItem In trkGPX.trkColl
                 If existingGPX.trkColl.Contains(trkItem.name) Then
-                    If overwrite Then
+                    If trkOverwrite Then
                         existingGPX.trkColl.Remove(trkItem.name)
                         existingGPX.trkColl.Add(trkItem)
                         Modified += 1
@@ -320,5 +319,6 @@ Public Class MergeWRT
         ' for the next track file.
         btnMerge.Enabled = False
         cbRte2Trk.Checked = False
+        If Modified > 0 Then frmXl8.formRtn("MODIFIED", "")
     End Sub
 End Class

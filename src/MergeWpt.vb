@@ -141,7 +141,7 @@ Public Class MergeWpt
         mergeGPX.translated = 0 'set up counter to see if we translated
         ' Symbols are mapped through the symbol row: its name in the merge set, then the name of
         ' that row in the existing set.
-        If existingGPX.fromSet <> mergeGPX.fromSet Then 'doing translate, make sure user knows about it
+        If existingGPX.fromSet <> mergeGPX.currentToSet Then 'doing translate, make sure user knows about it
             retAnsver = MsgBox("Merged waypoints will be translated to current 'From Set' !" + vbCrLf + "Have you verified input set and want to continue?", MsgBoxStyle.YesNo)
             If retAnsver = MsgBoxResult.No Then
                 Exit Sub
@@ -149,7 +149,7 @@ Public Class MergeWpt
             Dim NewSymIdx As Integer
             Dim dummy As Boolean
             For Each wpt In mergeGPX.wptColl
-                NewSymIdx = Xdata.FindSymbolRow(wpt.sym, mergeGPX.fromSet, CGPX8.SYMtype.WAYPOINT)
+                NewSymIdx = Xdata.FindSymbolRow(wpt.sym, mergeGPX.currentToSet, CGPX8.SYMtype.WAYPOINT)
                 wpt.Sym = Xdata.FindSymbolName(NewSymIdx, existingGPX.fromSet, dummy)
                 ' The flag counts waypoints whose symbol was replaced differently.
                 If dummy Then

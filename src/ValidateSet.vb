@@ -103,6 +103,7 @@ Public Class ValidateSet
         gpxInfo.toSet = gpxInfo.fromSet
         gpxInfo.fromVendor = gpxGen.getVendor(gpxInfo.toSet)
         gpxInfo.toVendor = gpxInfo.fromVendor
+        gpxInfo.toSetName = CStr(lbValSet.SelectedItem)
 
         If (gpxInfo.toVendor = "KML") Then
             saveDialog.Filter = "KML Files (*.kml)|*.kml"

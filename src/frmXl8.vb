@@ -318,7 +318,7 @@ Public Class frmXl8
         Dim ret As DialogResult
         Dim modFlag As Boolean = False
         wptCnt = myGPX.wptColl.Count
-        myGPX.fromSet = lbFromSet.SelectedIndex
+        myGPX.fromSet = lbFromSet.SelectedIndex + FromOffset
         lbFromSet.Enabled = False
         MergeWpt.LoadMergeInfo(myGPX, cgpx8)
         ret = MergeWpt.ShowDialog(Me)
@@ -336,7 +336,7 @@ Public Class frmXl8
     Private Sub btnTestInSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestInSet.Click
         Dim ret As Integer
         Dim retStr As String = ""
-        ret = cgpx8.checkSet(myGPX, cgpx8.FromSet, retStr)
+        ret = cgpx8.checkSet(myGPX, myGPX.fromSet, retStr)
         If (ret <> 0) Then
             MsgBox("The following " & ret & " symbols were not found in selected FROM set for this file." & Chr(13) & Chr(10) & "Translation may not be correct!" & Chr(13) & Chr(10) & retStr)
         Else
@@ -385,7 +385,7 @@ Public Class frmXl8
         Dim WRTcnt As Integer = 0
         Dim ret As DialogResult
         WRTcnt = myGPX.rteColl.Count
-        myGPX.fromSet = lbFromSet.SelectedIndex
+        myGPX.fromSet = lbFromSet.SelectedIndex + FromOffset
         lbFromSet.Enabled = False
         MergeWRT.loadWRT(myGPX, cgpx8, tbINfile.Text)
         ret = MergeWRT.ShowDialog
