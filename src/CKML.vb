@@ -1,3 +1,4 @@
+Imports <xmlns="http://www.opengis.net/kml/2.2">
 ''' <summary>
 ''' Writes GPX data as a KML document: shared styles first, then folders of waypoints, routes and
 ''' tracks that link to those styles by id.

@@ -4,7 +4,8 @@ Imports System.Reflection
 ''' Answers the modal dialogs that the program opens while a test waits in them, one answer per
 ''' dialog in turn: a message box gets the button of that name clicked, a file dialog gets the
 ''' path typed and Open or Save clicked, and an Action(Of Form) is run on any other modal form.
-''' A dialog with no answer left is closed with OK or Cancel. Message texts are kept in Shown.
+''' Forms open before it starts are left alone, and a dialog with no answer left is closed with
+''' OK or Cancel. Message texts are kept in Shown.
 ''' </summary>
 Public Class DialogAnswers
     Implements IDisposable
@@ -18,6 +19,7 @@ Public Class DialogAnswers
         For Each answer In answers
             mAnswers.Enqueue(answer)
         Next
+        mAnswered.UnionWith(Application.OpenForms.Cast(Of Form))
         AddHandler mTimer.Tick, AddressOf Tick
         mTimer.Start()
     End Sub
