@@ -1,0 +1,87 @@
+Imports System.Reflection
+
+Public Class EditTests
+
+    Private Shared Function ApplyGarmin() As frmXl8
+        Dim main = OpenInMain("garmin.gpx")
+        main.lbToSet.SelectedIndex = 1
+        main.btnApply.PerformClick()
+        Return main
+    End Function
+
+    Private Shared Function EditRow(main As frmXl8, row As Integer, edit As Action(Of WptEdit), ParamArray more As Object()) As String
+        Dim shown As String = ""
+        main.lvWpts.Items(row).Selected = True
+        Dim editor As Action(Of Form) =
+            Sub(f)
+                Dim w = DirectCast(f, WptEdit)
+                edit(w)
+                Using answers As New DialogAnswers(more)
+                    w.btnSave.PerformClick()
+                    shown = answers.Text
+                End Using
+                If w.Visible Then w.btnCancel.PerformClick()
+            End Sub
+        Using answers As New DialogAnswers(editor)
+            main.EditWaypointStripMenuItem.PerformClick()
+            Return shown & answers.Text
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub RenamingAWaypointResortsTheListAndRenamesRoutePoints()
+        Dim main = ApplyGarmin()
+        Dim shown = EditRow(main, 1, Sub(w)
+                                         w.tbWpt.Text = "Car Park"
+                                         w.tbCmt.Text = "Paved"
+                                     End Sub)
+        Assert.Contains("Waypoint name changed, inserted in sequence", shown)
+        Assert.Equal({"Camp", "Car Park", "Start"}, Column(main.lvWpts, 0))
+        Assert.Equal("Paved", main.myGPX.wptColl("Car Park").Cmt)
+        Dim route As RTE = main.myGPX.rteColl("Loop")
+        Assert.Equal("Car Park", route.RteWptColl(1).Name)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EditingElevationInFeetStoresMetresAndShowsTheNewSymbol()
+        Dim main = ApplyGarmin()
+        EditRow(main, 0, Sub(w)
+                             Assert.Equal("395", w.tbEle.Text)
+                             w.tbEle.Text = "1000"
+                             w.lbXSym.SelectedItem = "Picnic"
+                         End Sub)
+        Dim camp As WPT = main.myGPX.wptColl("Camp")
+        Assert.Equal(304.8, CDbl(camp.Ele), 1)
+        Assert.Equal({"Camp", "Picnic"}, {main.lvWpts.Items(0).Text, main.lvWpts.Items(0).SubItems(2).Text})
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EditRefusesAnEmptyNameOrCoordinateAndADuplicateName()
+        Dim main = ApplyGarmin()
+        Assert.Contains("Waypoint must have a name!", EditRow(main, 0, Sub(w) w.tbWpt.Text = ""))
+        Assert.Contains("Coordinates must have a value!", EditRow(main, 0, Sub(w) w.tbLat.Text = ""))
+        Assert.Contains("Waypoint with that name already exists", EditRow(main, 0, Sub(w) w.tbWpt.Text = "Start"))
+        Assert.Equal({"Camp", "Lot", "Start"}, Column(main.lvWpts, 0))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FindSelectsAnExactOrPartNameAndReportsNotFound()
+        Dim main = ApplyGarmin()
+        Dim find = GetType(frmXl8).GetMethod("tstbFind_keyUp", BindingFlags.NonPublic Or BindingFlags.Instance)
+        main.tstbFind.Text = "%tar"
+        find.Invoke(main, {main.tstbFind, New KeyEventArgs(Keys.Enter)})
+        Assert.Equal({2}, main.lvWpts.SelectedIndices.Cast(Of Integer).ToArray())
+        Using answers As New DialogAnswers()
+            main.tstbFind.Text = "start"
+            find.Invoke(main, {main.tstbFind, New KeyEventArgs(Keys.Enter)})
+            main.tstbFind.Text = "%zz"
+            find.Invoke(main, {main.tstbFind, New KeyEventArgs(Keys.Enter)})
+            Assert.Equal({"Waypoint(start) not found", "Waypoint containing(zz) not found"},
+                         answers.Shown.Select(Function(m) m.Substring(m.IndexOf(": ") + 2)).ToArray())
+        End Using
+        main.Close()
+    End Sub
+End Class
