@@ -10,9 +10,10 @@ Imports App = ZalneVio.My
 Friend Module Fixture
 
     Public ReadOnly Settings As App.MySettings = App.MySettings.Default
+    Private ReadOnly Folder As String = Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location)
 
     Public Function DataFile(name As String) As String
-        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name)
+        Return Path.Combine(Folder, "data", name)
     End Function
 
     Public Function OutFile(name As String) As String
@@ -24,7 +25,7 @@ Friend Module Fixture
     End Function
 
     Public Function LoadTable() As CGPX8
-        Settings.DefaultFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Default.txt")
+        Settings.DefaultFile = Path.Combine(Folder, "Default.txt")
         Dim table As New CGPX8
         Dim log As String = ""
         Assert.Equal(CGPX8.Status.OK, table.ReadXlateFile(table.FileName, log))
@@ -45,7 +46,7 @@ Friend Module Fixture
         App.MyProject.Forms.MergeWpt = Nothing
         App.MyProject.Forms.MergeWRT = Nothing
         App.MyProject.Forms.ValidateSet = Nothing
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Default.txt"),
+        File.Copy(Path.Combine(Folder, "Default.txt"),
                   Path.Combine(Application.UserAppDataPath, "Default.txt"), True)
         Dim main = App.MyProject.Forms.frmXl8
         main.Show()

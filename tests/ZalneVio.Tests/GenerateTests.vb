@@ -30,8 +30,8 @@ Public Class GenerateTests
         Assert.DoesNotContain("Parameter Errors", shown)
         Assert.Contains("Generation Successful", shown)
         Dim points = XDocument.Load(target)...<g:wpt>.ToArray()
-        Assert.Equal(15, points.Length)
-        Assert.Equal({"Default", "Airport", "Bridge"}, points.Take(3).Select(Function(p) p.<g:name>.Value).ToArray())
+        Assert.Equal(16, points.Length)
+        Assert.Equal({"Default", "Airport", "Boat Ramp"}, points.Take(3).Select(Function(p) p.<g:name>.Value).ToArray())
         Assert.Equal(Settings.GEN_Latitude + Settings.GEN_Row_Offset, CDbl(points(1).@lat), 6)
         Assert.Equal(Settings.GEN_Col_Offset, CDbl(points(2).@lon) - CDbl(points(1).@lon), 6)
     End Sub

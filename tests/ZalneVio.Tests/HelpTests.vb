@@ -8,8 +8,9 @@ Public Class HelpTests
         main.AboutToolStripMenuItem.PerformClick()
         Dim about = App.MyProject.Forms.abGPSxl8r
         Assert.True(about.Visible)
-        Assert.Equal("ZalneVio GPSxl8r", about.lblTitle.Text)
-        Assert.StartsWith("Version 1.0.0", about.lblVersion.Text)
+        Dim info = App.MyProject.Application.Info
+        Assert.Equal({info.ProductName, "Version " & info.Version.ToString, info.Copyright, info.Description},
+                     {about.lblTitle.Text, about.lblVersion.Text, about.lblCopyright.Text, about.lblDescription.Text})
         about.OK_Button.PerformClick()
         Assert.False(about.Visible)
         main.Close()

@@ -35,4 +35,21 @@ Public Class PrefsTests
             main.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SavedSettingsAreReadBackAtTheNextStart()
+        Dim before = Settings.KML_Track_Color
+        Try
+            Settings.KML_Track_Color = "Purple"
+            Assert.Equal(10, Settings.Low_Sym_Order.Count)
+            Settings.Save()
+            Settings.Reload()
+            Assert.Equal("Purple", Settings.KML_Track_Color)
+            Assert.Equal(10, Settings.Low_Sym_Order.Count)
+            Assert.Equal(1, Settings.ToSet)
+        Finally
+            Settings.KML_Track_Color = before
+            Settings.Save()
+        End Try
+    End Sub
 End Class
