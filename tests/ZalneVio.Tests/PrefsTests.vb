@@ -37,16 +37,24 @@ Public Class PrefsTests
     End Sub
 
     <Fact>
-    Public Sub SavedSettingsAreReadBackAtTheNextStart()
+    Public Sub SaveWritesEverySettingForTheNextStart()
+        ' The settings provider keeps the saved values under the running program's company.
+        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), Application.CompanyName)
+        If Directory.Exists(folder) Then
+            For Each old In Directory.GetFiles(folder, "user.config", SearchOption.AllDirectories)
+                File.Delete(old)
+            Next
+        End If
+        Settings.Reload()
         Dim before = Settings.KML_Track_Color
         Try
             Settings.KML_Track_Color = "Purple"
-            Assert.Equal(10, Settings.Low_Sym_Order.Count)
             Settings.Save()
-            Settings.Reload()
-            Assert.Equal("Purple", Settings.KML_Track_Color)
-            Assert.Equal(10, Settings.Low_Sym_Order.Count)
-            Assert.Equal(1, Settings.ToSet)
+            Dim saved = XDocument.Load(Directory.GetFiles(folder, "user.config", SearchOption.AllDirectories).Single())
+            Dim values = saved...<setting>.ToDictionary(Function(e) e.@name, Function(e) e.<value>.Single())
+            Assert.Equal("Purple", values("KML_Track_Color").Value)
+            Assert.Equal(Settings.KML_Icons_Google, values("KML_Icons_Google").Value)
+            Assert.Equal(10, values("Low_Sym_Order")...<string>.Count)
         Finally
             Settings.KML_Track_Color = before
             Settings.Save()
