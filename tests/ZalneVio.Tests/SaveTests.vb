@@ -89,4 +89,38 @@ Public Class SaveTests
         Assert.Equal("FF0000FF", doc...<k:Style>.Where(Function(s) s.@id = "rs_Loop0").<k:LineStyle>.<k:color>.Value)
         main.Close()
     End Sub
+
+    <Theory>
+    <InlineData("A2Z", "Camp Lot Start")>
+    <InlineData("Z2A", "Start Lot Camp")>
+    <InlineData("Route", "Lot Start Camp")>
+    <InlineData("None", "Start Camp Lot")>
+    Public Sub KmlPlacemarksFollowTheSortOrderAndOutputSwitches(order As String, names As String)
+        Dim table = LoadTable()
+        Dim data = ReadFile(table, "garmin.gpx")
+        Dim start As WPT = data.wptColl("Start")
+        data.wptColl.Remove("Start")
+        data.wptColl.Add(start, "Start", "Camp")
+        table.transGPX(data, 0, 5, "")
+        data.toSetName = "KML Google"
+        Settings.KML_PMS_A2Z = order = "A2Z"
+        Settings.KML_PMS_Z2A = order = "Z2A"
+        Settings.KML_PMS_Route = order = "Route"
+        Settings.KML_PMS_None = order = "None"
+        Settings.KML_OUT_Tracks = False
+        Dim target = OutFile("sorted.kml")
+        Try
+            Assert.Equal(CGPX8.Status.OK, New CKML().writeKML(table, data, target, "", "", ""))
+        Finally
+            Settings.KML_PMS_A2Z = True
+            Settings.KML_PMS_Z2A = False
+            Settings.KML_PMS_Route = False
+            Settings.KML_PMS_None = False
+            Settings.KML_OUT_Tracks = True
+        End Try
+        Dim doc = XDocument.Load(target)
+        Dim folders = doc...<k:Document>.<k:Folder>.ToArray()
+        Assert.Equal(names, String.Join(" ", folders(0).<k:Placemark>.<k:name>.Select(Function(n) n.Value)))
+        Assert.Equal("Tracks skipped 1", folders(2).<k:name>.Value)
+    End Sub
 End Class
