@@ -2,13 +2,6 @@ Imports System.Reflection
 
 Public Class EditTests
 
-    Private Shared Function ApplyGarmin() As frmXl8
-        Dim main = OpenInMain("garmin.gpx")
-        main.lbToSet.SelectedIndex = 1
-        main.btnApply.PerformClick()
-        Return main
-    End Function
-
     Private Shared Function EditRow(main As frmXl8, row As Integer, edit As Action(Of WptEdit), ParamArray more As Object()) As String
         Dim shown As String = ""
         main.lvWpts.Items(row).Selected = True
@@ -30,7 +23,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub RenamingAWaypointResortsTheListAndRenamesRoutePoints()
-        Dim main = ApplyGarmin()
+        Dim main = ApplyInMain("garmin.gpx", 1)
         Dim shown = EditRow(main, 1, Sub(w)
                                          w.tbWpt.Text = "Car Park"
                                          w.tbCmt.Text = "Paved"
@@ -45,7 +38,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub EditingElevationInFeetStoresMetresAndShowsTheNewSymbol()
-        Dim main = ApplyGarmin()
+        Dim main = ApplyInMain("garmin.gpx", 1)
         EditRow(main, 0, Sub(w)
                              Assert.Equal("395", w.tbEle.Text)
                              w.tbEle.Text = "1000"
@@ -59,7 +52,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub EditRefusesAnEmptyNameOrCoordinateAndADuplicateName()
-        Dim main = ApplyGarmin()
+        Dim main = ApplyInMain("garmin.gpx", 1)
         Assert.Contains("Waypoint must have a name!", EditRow(main, 0, Sub(w) w.tbWpt.Text = ""))
         Assert.Contains("Coordinates must have a value!", EditRow(main, 0, Sub(w) w.tbLat.Text = ""))
         Assert.Contains("Waypoint with that name already exists", EditRow(main, 0, Sub(w) w.tbWpt.Text = "Start"))
@@ -69,7 +62,7 @@ Public Class EditTests
 
     <Fact>
     Public Sub FindSelectsAnExactOrPartNameAndReportsNotFound()
-        Dim main = ApplyGarmin()
+        Dim main = ApplyInMain("garmin.gpx", 1)
         Dim find = GetType(frmXl8).GetMethod("tstbFind_keyUp", BindingFlags.NonPublic Or BindingFlags.Instance)
         main.tstbFind.Text = "%tar"
         find.Invoke(main, {main.tstbFind, New KeyEventArgs(Keys.Enter)})

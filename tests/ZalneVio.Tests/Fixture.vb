@@ -62,6 +62,14 @@ Friend Module Fixture
         Return main
     End Function
 
+    ''' <summary>Opens a test data file in the main window and applies the translation to an Out Set.</summary>
+    Public Function ApplyInMain(name As String, outSet As Integer) As frmXl8
+        Dim main = OpenInMain(name)
+        main.lbToSet.SelectedIndex = outSet
+        main.btnApply.PerformClick()
+        Return main
+    End Function
+
     Public Function Column(list As ListView, index As Integer) As String()
         Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(index).Text).ToArray()
     End Function

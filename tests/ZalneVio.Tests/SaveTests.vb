@@ -7,9 +7,7 @@ Public Class SaveTests
 
     <Fact>
     Public Sub SaveWritesTheTranslatedSymbolsForTheOutVendor()
-        Dim main = OpenInMain("garmin.gpx")
-        main.lbToSet.SelectedIndex = 1
-        main.btnApply.PerformClick()
+        Dim main = ApplyInMain("garmin.gpx", 1)
         Dim target = OutFile("saved.gpx")
         Using New DialogAnswers(target)
             main.btnSave.PerformClick()
@@ -64,9 +62,7 @@ Public Class SaveTests
 
     <Fact>
     Public Sub SaveAsKmlWritesStylesAndPlacemarkFolders()
-        Dim main = OpenInMain("garmin.gpx")
-        main.lbToSet.SelectedIndex = 5
-        main.btnApply.PerformClick()
+        Dim main = ApplyInMain("garmin.gpx", 5)
         Dim target = OutFile("saved.kml")
         Dim comment As Action(Of Form) = Sub(f)
                                              DirectCast(f, CmtDialog).rtbComment.Text = "Weekend"

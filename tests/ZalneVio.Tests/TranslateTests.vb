@@ -2,9 +2,7 @@ Public Class TranslateTests
 
     <Fact>
     Public Sub ApplyFillsTheTranslatedSymbolsAndCount()
-        Dim main = OpenInMain("garmin.gpx")
-        main.lbToSet.SelectedIndex = 1
-        main.btnApply.PerformClick()
+        Dim main = ApplyInMain("garmin.gpx", 1)
         Assert.Equal({"Campground", "Parking", "Trailhead"}, Column(main.lvWpts, 2))
         Assert.Equal("3", main.tbTrans.Text)
         Assert.Equal("DeLorme", main.tbToVendor.Text)
