@@ -515,7 +515,7 @@ Public Class CKML
             ' this one description ends up in every track placemark. The CDATA keeps the <i>
             ' markup unescaped so the viewer can render it.
             dpoint = _
-                New XElement("description", _
+                New XElement(GetXmlNamespace() + "description", _
                 New XCData("<i>" & desc & "</i>"))
 
             Return <Folder xmlns="http://www.opengis.net/kml/2.2">

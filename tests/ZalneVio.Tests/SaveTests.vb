@@ -80,6 +80,7 @@ Public Class SaveTests
         Assert.Equal(Settings.KML_Icons_Google & "campground.png", doc...<k:Style>.<k:IconStyle>.<k:Icon>.<k:href>.First.Value)
         Assert.Equal({"Waypoints", "Routes", "Tracks"}, doc...<k:Document>.<k:Folder>.<k:name>.Select(Function(n) n.Value).ToArray())
         Assert.Equal({"Camp", "Lot", "Start"}, doc...<k:Folder>.First.<k:Placemark>.<k:name>.Select(Function(n) n.Value).ToArray())
+        Assert.Equal("<i>Weekend</i>", doc...<k:Placemark>.Last.<k:description>.Value)
         Assert.Equal(3 * 3, doc...<k:Style>.Count - 2 + doc...<k:StyleMap>.Count)
         Assert.Equal("FFFFFF00", doc...<k:Style>.Where(Function(s) s.@id = "ts_Hike0").<k:LineStyle>.<k:color>.Value)
         Assert.Equal("FF0000FF", doc...<k:Style>.Where(Function(s) s.@id = "rs_Loop0").<k:LineStyle>.<k:color>.Value)
