@@ -282,11 +282,11 @@ Public Class MergeWRT
                 If existingGPX.rteColl.Contains(rte.name) Then
                     If rteOverwrite Then
                         existingGPX.rteColl.Remove(rte.name)
-                        existingGPX.rteColl.Add(rte)
+                        existingGPX.rteColl.Add(rte, rte.name)
                         Modified += 1
                     End If
                 Else
-                    existingGPX.rteColl.Add(rte)
+                    existingGPX.rteColl.Add(rte, rte.name)
                     Modified += 1
                 End If
             Next
@@ -302,11 +302,11 @@ Public Class MergeWRT
                 If existingGPX.trkColl.Contains(trkItem.name) Then
                     If trkOverwrite Then
                         existingGPX.trkColl.Remove(trkItem.name)
-                        existingGPX.trkColl.Add(trkItem)
+                        existingGPX.trkColl.Add(trkItem, trkItem.name)
                         Modified += 1
                     End If
                 Else
-                    existingGPX.trkColl.Add(trkItem)
+                    existingGPX.trkColl.Add(trkItem, trkItem.name)
                     Modified += 1
                 End If
             Next

@@ -58,4 +58,34 @@ Public Class MergeTests
         Assert.Equal({44.21, 44.15, 44.1}, points)
         main.Close()
     End Sub
+
+    <Fact>
+    Public Sub MergingTheSameFileTwiceFindsTheMergedRoutesAndTracksByName()
+        Dim main = OpenInMain("delorme.gpx")
+        Dim shown As String = ""
+        Dim merge As Action(Of Form) =
+            Sub(f)
+                Dim m = DirectCast(f, MergeWRT)
+                For Each answer In {"Yes", "OK"}
+                    Using answers As New DialogAnswers(DataFile("delorme_rte.gpx"), answer)
+                        m.btnRteFile.PerformClick()
+                        shown = answers.Text
+                    End Using
+                    m.cbRte2Trk.Checked = True
+                    Using answers As New DialogAnswers(DataFile("delorme_rte.gpx"), "OK")
+                        m.btnTrack.PerformClick()
+                        shown &= answers.Text
+                    End Using
+                    m.btnMerge.PerformClick()
+                Next
+                m.Close()
+            End Sub
+        Using New DialogAnswers(merge)
+            main.DeLormeWptRteTrkToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Contains("Duplicate route(s): Drive, Back", shown)
+        Assert.Contains("Duplicate Track(s): Drive, Back", shown)
+        Assert.Equal({"2", "4"}, {main.tbRoutes.Text, main.tbTracks.Text})
+        main.Close()
+    End Sub
 End Class
