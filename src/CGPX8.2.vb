@@ -105,7 +105,8 @@ Partial Public Class CGPX8
             'Read all the waypoints in the file and restore their data into the current WayPoint collection.
             For Each xWpt As XElement In gpxDoc.<gpx>.<wpt>
                 wptCounter += 1
-                If xWpt.<name>.Value.Length < 1 Then 'check for zero length waypoint names. delorme puts out an occasional zero length name.
+                isGeocache = False
+                If Len(xWpt.<name>.Value) < 1 Then 'check for zero length waypoint names. delorme puts out an occasional zero length name.
                     'get a name off the symbol..
                     If xWpt.<sym>.Value.Contains("Geocache") Then
                         isGeocache = True
@@ -124,7 +125,8 @@ Partial Public Class CGPX8
                 If xWpt.<ele>.Value < 1 And xWpt.<ele>.Value > -1 Then
                     xWpt.<ele>.Value = 0  ' eliminate spurious lowrance altitude readings when there are no gpses locked into satellites. gpsxl8r is not going to use any reading less than zero in internal processing.
                 End If
-                Dim twpt As New WPT(xWpt.<name>.Value, _
+                ' A waypoint without a name element gets an empty name, like one with an empty name.
+                Dim twpt As New WPT(If(xWpt.<name>.Value, ""), _
                                     xWpt.@lat, _
                                     xWpt.@lon, _
                                     xWpt.<ele>.Value, _
@@ -170,7 +172,7 @@ Partial Public Class CGPX8
                 Try 'Try Adding waypoint to the collection.
                     ' Waypoints are keyed by name. A repeated name makes Add throw, the later
                     ' waypoint is logged and dropped, and the first one with that name stays.
-                    data.wptColl.Add(twpt, xWpt.<name>.Value)
+                    data.wptColl.Add(twpt, twpt.Name)
                 Catch ex As Exception
                     wptError += 1
                     log = log & "Failed to add waypoint(" & wptCounter & ") - duplicate name(" & xWpt.<name>.Value & ") sym(" & xWpt.<sym>.Value & ")" & vbCrLf

@@ -93,8 +93,8 @@ Partial Public Class CGPX8
         fname = uri.Substring(ix + 1)
         ' dir excludes the trailing separator.
         dir = uri.Substring(0, ix)
-        ' The extension starts at the first dot, so "a.b.gpx" gives base "a" and ext "b.gpx".
-        ix = fname.IndexOf(".")
+        ' The extension starts at the last dot, so "a.b.gpx" gives base "a.b" and ext "gpx".
+        ix = fname.LastIndexOf(".")
         If ix < 0 Then
             base = fname
             ext = ""

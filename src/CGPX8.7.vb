@@ -117,7 +117,7 @@ Partial Public Class CGPX8
         End If
         'trim any white spaces
         trim_str = lat_str.Replace(" ", "")
-        If (Regex.Match(trim_str, "^-?\d{0,3}.\d{1,}$").Success = False) Then
+        If (Regex.Match(trim_str, "^-?\d{0,3}\.?\d{1,}$").Success = False) Then
             Return False
         End If
         lat_double = trim_str
@@ -138,7 +138,7 @@ Partial Public Class CGPX8
         End If
         'trim any white spaces
         trim_str = lon_str.Replace(" ", "")
-        If (Regex.Match(trim_str, "^-?\d{0,4}.\d{1,}$").Success = False) Then
+        If (Regex.Match(trim_str, "^-?\d{0,4}\.?\d{1,}$").Success = False) Then
             Return False
         End If
         lon_double = trim_str
@@ -161,7 +161,7 @@ Partial Public Class CGPX8
         End If
         'trim any white spaces
         trim_str = offset_str.Replace(" ", "")
-        If (Regex.Match(trim_str, "^-?\d{0,1}.\d{1,6}$").Success = False) Then
+        If (Regex.Match(trim_str, "^-?\d{0,1}\.?\d{1,6}$").Success = False) Then
             Return False
         End If
 
@@ -184,7 +184,7 @@ Partial Public Class CGPX8
         End If
         'trim any white spaces
         trim_str = columns_str.Replace(" ", "")
-        If (Regex.Match(trim_str, "^?\d{1,2}$").Success = False) Then
+        If (Regex.Match(trim_str, "^\d{1,2}$").Success = False) Then
             Return False
         End If
 

@@ -115,11 +115,11 @@ Partial Public Class CGPX8
         Public Function PlainWptToXElement(waypoint As Object) As XElement
             Return _
                 <wpt lat=<%= waypoint.Loc.Lat %> lon=<%= waypoint.Loc.Lon %> xmlns="http://www.topografix.com/GPX/1/1">
-                    <name><%= waypoint.Name %></name>
                     <ele><%= waypoint.Ele %></ele>
-                    <sym><%= waypoint.XSym %></sym>
+                    <name><%= waypoint.Name %></name>
                     <cmt><%= waypoint.Cmt %></cmt>
                     <desc><%= waypoint.Desc %></desc>
+                    <sym><%= waypoint.XSym %></sym>
                 </wpt>
         End Function
 #End Region

@@ -113,6 +113,8 @@ Partial Public Class CGPX8
         Set(value As String)
             If (value = "" Or value = "Default") Then
                 mFileName = My.Settings.DefaultFile
+            Else
+                mFileName = value
             End If
         End Set
     End Property
@@ -144,8 +146,9 @@ Partial Public Class CGPX8
         mGroupSet = -1
         mDefRteColorLine = -1
         mDefTrkColorLine = -1
+        mMyColorStart = -1
 
-        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(mFileName)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(fname)
             Dim colname As String 'current column name
             MyReader.TextFieldType = FileIO.FieldType.Delimited
             MyReader.SetDelimiters("|")
@@ -199,11 +202,11 @@ Partial Public Class CGPX8
 
             End While
             MyReader.Close()
-            ' A usable file needs at least two vendor columns, and both default colour rows at row
-            ' 10 or later. On failure, mTable is left as it was, but the marker fields have
-            ' already been overwritten.
-            If mGroupSet < 2 Or mDefRteColorLine < 10 Or mDefTrkColorLine < 10 Then
-                log &= "Invalid Translation file" & mFileName
+            ' A usable file needs at least two vendor columns, both default colour rows at row 10
+            ' or later, and a My Colors row after them. On failure, mTable is left as it was, but
+            ' the marker fields have already been overwritten.
+            If mGroupSet < 2 Or mDefRteColorLine < 10 Or mDefTrkColorLine < 10 Or mMyColorStart < 10 Then
+                log &= "Invalid Translation file" & fname
                 Return CGPX8.Status.ERR
             End If
 
@@ -212,7 +215,7 @@ Partial Public Class CGPX8
         ' second, as long as the file is unchanged between them.
         ReDim mTable(j - 1)
         j = 0
-        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(mFileName)
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(fname)
             MyReader.TextFieldType = FileIO.FieldType.Delimited
             MyReader.SetDelimiters("|")
             While Not MyReader.EndOfData

@@ -329,9 +329,9 @@ Public Class CKML
         Dim alpha As Integer
         ' KML colours are aabbggrr, so the alpha byte goes in front of the BGR part. Opacity is a
         ' percentage: 100 gives 255 ("FF"), and 50 gives Math.Round(127.5) = 128 ("80"), since
-        ' Math.Round rounds halves to even.
+        ' Math.Round rounds halves to even. Alphas below 16 keep a leading zero, so 0 gives "00".
         alpha = CInt(Math.Round(opacity * 2.55))
-        Return Hex(alpha) + cgpx8.getBGR(name, inv_name)
+        Return Hex(alpha).PadLeft(2, "0"c) + cgpx8.getBGR(name, inv_name)
     End Function
 
     Public Sub sortData(ByRef data As GPXdata, ByRef WA As Array)

@@ -4,7 +4,7 @@ Public Class CmtDialog
         ' Returning OK tells the calling screen to read rtbComment.Text; Cancel and Escape return
         ' Cancel.
         Me.DialogResult = Windows.Forms.DialogResult.OK
-        rtbComment.Text.Trim()
+        rtbComment.Text = rtbComment.Text.Trim()
         Me.Close()
     End Sub
 

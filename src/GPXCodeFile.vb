@@ -23,9 +23,9 @@ Module GPXCodeFile
 
         Dim whole_degs As Double
         Dim min_fraction As Double
-        ' Int floors, so -1.5 gives "-2 30".
-        whole_degs = Int(d)
-        min_fraction = (d - whole_degs) * 60
+        ' Fix truncates toward zero and the minutes keep no sign, so -1.5 gives "-1 30".
+        whole_degs = Fix(d)
+        min_fraction = Math.Abs(d - whole_degs) * 60
         Deg2DegMin = whole_degs & " " & min_fraction
 
     End Function

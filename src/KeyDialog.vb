@@ -1,7 +1,7 @@
 Public Class KeyDialog
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        rtbKey.Text.Trim()
+        rtbKey.Text = rtbKey.Text.Trim()
         ' The caller reads OK from ShowDialog to know a prefix was entered rather than cancelled.
         DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()

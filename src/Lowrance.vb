@@ -63,10 +63,8 @@ Public Class Lowrance
                 waypt.Depth = 0
             End If
             waypt.DispMode = "SymbolAndName"
-            ' The test counts category elements across every waypoint in the file, not only p6, so
-            ' once any waypoint carries one, each waypoint goes through the category and type
-            ' conversion.
-            If Q6.<wpt>.<extensions>.<endura:waypoint>.<endura:category>.Count Then
+            ' Only a waypoint with a category goes through the category and type conversion.
+            If p6.<extensions>.<endura:waypoint>.<endura:category>.Count Then
                 Dim c As Integer = CInt(p6.<extensions>.<endura:waypoint>.<endura:category>.Value)
                 Dim t As Integer = CInt(p6.<extensions>.<endura:waypoint>.<endura:type>.Value)
                 waypt.Sym = gpx8.Low_Sym(c, t)

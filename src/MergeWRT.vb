@@ -183,6 +183,8 @@ Public Class MergeWRT
                     tbTrackFile.Text = ""
                     Exit Sub
                 End If
+                ' msg now collects only the conversion failures, which are shown after the loop.
+                msg = ""
                 For Each rte In trkGPX.rteColl
                     Try 'but not for duplicates...
                         Dim newTrk As New TRK(rte.Name)
@@ -230,6 +232,7 @@ Public Class MergeWRT
                         msg += "Failed to add Track - duplicate name(" & rte.Name & vbCrLf
                     End Try
                 Next
+                If msg.Length Then MsgBox(msg, MsgBoxStyle.Exclamation)
             End If
             'check for duplicate tracks
             msg = ""

@@ -25,7 +25,9 @@ Public Class Prefs
     Private Sub lbPathColor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbPathColor.SelectedIndexChanged
         Dim tmp1 As String
         Dim tmp2 As String = ""
-        ' Needs cgpx, so LoadColors must run before the list can be used.
+        ' Needs cgpx, so LoadColors must run before the list can be used. Clearing the list
+        ' leaves no selection, and there is nothing to show then.
+        If lbPathColor.SelectedIndex < 0 Then Exit Sub
         tmp1 = lbPathColor.Items(lbPathColor.SelectedIndex).ToString
         tbShowPathColor.BackColor = ColorSwap(tmp1)
 
@@ -128,11 +130,11 @@ Public Class Prefs
             ' Only convert on a real unit change. Metric is updated afterwards, so this test still
             ' sees the old unit.
             If My.Settings.Metric <> cbMetric.Checked Then 'then convert all 
-                ' An empty elevation skips the conversion. When elevation is present, tbDepth must
-                ' also hold a number, because CDbl throws on empty or non-numeric text.
+                ' An empty elevation skips the conversion, and a depth that is not a number is taken
+                ' as 0.
                 If WptEdit.tbEle.Text.Length Then
                     Dim wele As Double = CDbl(WptEdit.tbEle.Text)
-                    Dim wdepth As Double = CDbl(WptEdit.tbDepth.Text) 'store it
+                    Dim wdepth As Double = If(IsNumeric(WptEdit.tbDepth.Text), CDbl(WptEdit.tbDepth.Text), 0) 'store it
                     Dim ele As Double
                     Dim depth As Double
 

@@ -82,9 +82,10 @@ Public Class ValidateSet
             errcode = errcode + 1
         End If
 
-        ' The column count result is not added to errcode, so a bad count never triggers the
-        ' continue prompt.
-        gpxGen.validateColumns(mtbColumns.Text, generateColumns)
+        ' A bad column count leaves the default of 10 columns and counts as an error.
+        If (gpxGen.validateColumns(mtbColumns.Text, generateColumns) = False) Then
+            errcode = errcode + 1
+        End If
 
         ' Choosing Yes continues with whatever values the failed validations left in the generate
         ' variables.

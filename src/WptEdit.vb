@@ -112,6 +112,14 @@ Public Class WptEdit
             End If
         End If
 
+        ' An empty depth becomes 0, as an empty elevation does below, and text that is not a number
+        ' is refused before the conversions.
+        If tbDepth.Text.Length = 0 Then tbDepth.Text = "0"
+        If Not IsNumeric(tbDepth.Text) Or (tbEle.Text.Length > 0 And Not IsNumeric(tbEle.Text)) Then
+            MsgBox("Elevation and depth must be numbers!")
+            Exit Sub
+        End If
+
         Dim modified As Boolean = False
         Dim cmt_mod As Boolean = False
         If tbLat.Text.Length And tbLat.Text <> curWpt.Loc.Lat Then
@@ -122,8 +130,9 @@ Public Class WptEdit
             curWpt.Loc.Lon = tbLon.Text
             modified = True
         End If
-        If tbDepth.Text.Length And tbDepth.Text <> curWpt.Depth Then
-            curWpt.Depth = tbDepth.Text
+        ' Only metric text can be compared with the stored metres; feet are handled below.
+        If Prefs.cbMetric.Checked And tbDepth.Text.Length And tbDepth.Text <> curWpt.Depth Then
+            curWpt.Depth = Math.Abs(CDbl(tbDepth.Text))
             modified = True
         End If
 
@@ -235,10 +244,10 @@ Public Class WptEdit
         ' the entry
 
         MsgBox(in_lat)
-        testCoord = New Coord(in_lat, 0)
+        testCoord = New Coord(If(IsNumeric(in_lat), in_lat, "0"), 0)
         ' Input counts as valid only when the Coord built from it prints back the identical text.
         ' Other spellings of a number, such as "45.10", are rejected and the stored value is
-        ' restored.
+        ' restored. Text that is not a number, or none, is tested as "0" and rejected the same way.
         If testCoord.Lat.ToString <> in_lat Then
             MsgBox(in_lat + " Is not a valid Latitude - values must be between 90 and -90")
             tbLat.Text = curWpt.Loc.Lat
@@ -255,7 +264,7 @@ Public Class WptEdit
         ' the entry
         in_lon = tbLon.Text
         MsgBox(in_lon)
-        testCoord = New Coord(0, in_lon)
+        testCoord = New Coord(0, If(IsNumeric(in_lon), in_lon, "0"))
         If testCoord.Lon.ToString <> in_lon Then
             MsgBox(in_lon + " Is not a valid Longitude - values must be between 180 and -180")
             tbLon.Text = curWpt.Loc.Lon

@@ -29,7 +29,8 @@ Public Class frmXl8
         If (My.Settings.ToSet > cgpx8.LastSet) Then My.Settings.ToSet = 1 'The left is "sacred" match to code in CGPXl8r.readXlateFile
         ' Setting SelectedIndex raises the SelectedIndexChanged handlers, which read FromOffset
         ' and fill myGPX. The loop above must therefore run first.
-        lbFromSet.SelectedIndex = 0
+        ' With no set for the vendor the In Set list stays empty and nothing is selected.
+        If lbFromSet.Items.Count > 0 Then lbFromSet.SelectedIndex = 0
         lbToSet.SelectedIndex = My.Settings.ToSet
         Dim ttip As New ToolTip
         Dim ttip2 As New ToolTip
@@ -141,10 +142,11 @@ Public Class frmXl8
         Dim retSt As CGPX8.Status
         Dim ret As DialogResult
         Dim fileDlg As New OpenFileDialog
-        myGPX = New GPXdata
         fileDlg.Filter = "GPX Files (*.gpx)|*.gpx"
         ret = fileDlg.ShowDialog
         If (ret = DialogResult.OK) Then
+            ' The loaded data is replaced only once a file is chosen, so Cancel keeps it.
+            myGPX = New GPXdata
             tssl2.Text = "Reading " & FileIO.FileSystem.GetName(fileDlg.FileName) & " ..."
             tbINfile.Text = fileDlg.FileName
             ' Everything is disabled first, so a failed read leaves no action available on the old
@@ -252,7 +254,11 @@ Public Class frmXl8
             Else
                 rtnSt = cgpx8.writeGPX(myGPX, fileDlg.FileName, returnMsg)
             End If
-            If (rtnSt <> CGPX8.Status.OK) Then MsgBox(returnMsg)
+            ' A failed write keeps Save enabled and the status unchanged.
+            If (rtnSt <> CGPX8.Status.OK) Then
+                MsgBox(returnMsg)
+                Exit Sub
+            End If
             tssl2.Text = "File saved"
             ' Save stays disabled until the next Apply enables it.
             btnSave.Enabled = False

@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports App = ZalneVio.My
 
 Public Class EditTests
 
@@ -56,7 +57,37 @@ Public Class EditTests
         Assert.Contains("Waypoint must have a name!", EditRow(main, 0, Sub(w) w.tbWpt.Text = ""))
         Assert.Contains("Coordinates must have a value!", EditRow(main, 0, Sub(w) w.tbLat.Text = ""))
         Assert.Contains("Waypoint with that name already exists", EditRow(main, 0, Sub(w) w.tbWpt.Text = "Start"))
+        Dim leave = GetType(WptEdit).GetMethod("tbLat_Leave", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim refused As String = ""
+        EditRow(main, 0, Sub(w)
+                             w.tbLat.Text = ""
+                             Using answers As New DialogAnswers()
+                                 leave.Invoke(w, {w.tbLat, EventArgs.Empty})
+                                 refused = answers.Text
+                             End Using
+                         End Sub)
+        Assert.Contains(" Is not a valid Latitude", refused)
         Assert.Equal({"Camp", "Lot", "Start"}, Column(main.lvWpts, 0))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EditTakesDepthInTheShownUnitsAndRefusesTextThatIsNotANumber()
+        Dim main = ApplyInMain("garmin.gpx", 1)
+        Dim camp As WPT = main.myGPX.wptColl("Camp")
+        camp.Depth = 10
+        Assert.Contains("Nothing modified.", EditRow(main, 0, Sub(w) Assert.Equal("33", w.tbDepth.Text)))
+        Assert.Contains("Elevation and depth must be numbers!", EditRow(main, 0, Sub(w) w.tbEle.Text = "high"))
+        EditRow(main, 0, Sub(w) w.tbDepth.Text = "")
+        Assert.Equal(0.0, CDbl(camp.Depth))
+        Dim prefs = App.MyProject.Forms.Prefs
+        prefs.cbMetric.Checked = True
+        Try
+            EditRow(main, 0, Sub(w) w.tbDepth.Text = "-5")
+        Finally
+            prefs.cbMetric.Checked = False
+        End Try
+        Assert.Equal(5.0, CDbl(camp.Depth))
         main.Close()
     End Sub
 

@@ -3,13 +3,14 @@ Imports <xmlns:k="http://www.opengis.net/kml/2.2">
 
 Public Class GenerateTests
 
-    Private Shared Function Generate(setIndex As Integer, target As String, ParamArray more As Object()) As String
+    Private Shared Function Generate(setIndex As Integer, columns As String, target As String, ParamArray more As Object()) As String
         Dim main = StartMain()
         Dim shown As String = ""
         Dim generateFile As Action(Of Form) =
             Sub(f)
                 Dim v = DirectCast(f, ValidateSet)
                 v.lbValSet.SelectedIndex = setIndex
+                v.mtbColumns.Text = columns
                 Using answers As New DialogAnswers(New Object() {target}.Concat(more).ToArray())
                     v.btnGenerate.PerformClick()
                     shown = answers.Text
@@ -26,7 +27,7 @@ Public Class GenerateTests
     <Fact>
     Public Sub GenerateWritesOneWaypointPerSymbolOnTheShownGrid()
         Dim target = OutFile("garmin-set.gpx")
-        Dim shown = Generate(0, target)
+        Dim shown = Generate(0, "10", target)
         Assert.DoesNotContain("Parameter Errors", shown)
         Assert.Contains("Generation Successful", shown)
         Dim points = XDocument.Load(target)...<g:wpt>.ToArray()
@@ -37,10 +38,15 @@ Public Class GenerateTests
     End Sub
 
     <Fact>
+    Public Sub GenerateAsksBeforeGoingOnWithoutAColumnCount()
+        Assert.Equal("Parameter Errors: Do You want to continue?", Generate(0, "", "No"))
+    End Sub
+
+    <Fact>
     Public Sub GenerateKmlForKmlGoogleLinksTheGoogleIcons()
         Dim target = OutFile("google-set.kml")
         Dim ok As Action(Of Form) = Sub(f) DirectCast(f, CmtDialog).OK_Button.PerformClick()
-        Assert.Contains("Generation Successful", Generate(5, target, ok))
+        Assert.Contains("Generation Successful", Generate(5, "10", target, ok))
         Dim hrefs = XDocument.Load(target)...<k:href>.Select(Function(h) h.Value).ToArray()
         Assert.NotEmpty(hrefs)
         Assert.All(hrefs, Sub(h) Assert.StartsWith(Settings.KML_Icons_Google, h))

@@ -60,6 +60,27 @@ Public Class MergeTests
     End Sub
 
     <Fact>
+    Public Sub RouteToTrackConversionReportsTheRoutesItCouldNotConvert()
+        Dim main = OpenInMain("delorme.gpx")
+        Dim shown As String = ""
+        Dim merge As Action(Of Form) =
+            Sub(f)
+                Dim m = DirectCast(f, MergeWRT)
+                m.cbRte2Trk.Checked = True
+                Using answers As New DialogAnswers(DataFile("delorme_rtetrk.gpx"))
+                    m.btnTrack.PerformClick()
+                    shown = answers.Text
+                End Using
+                m.Close()
+            End Sub
+        Using New DialogAnswers(merge)
+            main.DeLormeWptRteTrkToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Contains("Failed to add Track - duplicate name(Hill", shown)
+        main.Close()
+    End Sub
+
+    <Fact>
     Public Sub MergingTheSameFileTwiceFindsTheMergedRoutesAndTracksByName()
         Dim main = OpenInMain("delorme.gpx")
         Dim shown As String = ""

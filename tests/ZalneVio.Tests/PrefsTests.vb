@@ -37,6 +37,23 @@ Public Class PrefsTests
     End Sub
 
     <Fact>
+    Public Sub AUnitChangeConvertsTheEditorsElevationWhenItsDepthIsEmpty()
+        Dim main = OpenInMain("garmin.gpx")
+        Dim editor = App.MyProject.Forms.WptEdit
+        editor.tbEle.Text = "100"
+        editor.tbDepth.Text = ""
+        Try
+            main.EditPrefsToolStripMenuItem.PerformClick()
+            App.MyProject.Forms.Prefs.cbMetric.Checked = True
+            App.MyProject.Forms.Prefs.Close()
+            Assert.Equal(30.48, CDbl(editor.tbEle.Text), 2)
+        Finally
+            Settings.Metric = False
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesEverySettingForTheNextStart()
         ' The settings provider keeps the saved values under the running program's company.
         Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), Application.CompanyName)

@@ -2,7 +2,7 @@ Public Class RulesTests
 
     <Theory>
     <InlineData("C:\gps\trip.gpx", "FILE", "C:\gps", "trip.gpx", "trip", "gpx")>
-    <InlineData("http://host/icons/a.b.png", "WEB", "http://host/icons", "a.b.png", "a", "b.png")>
+    <InlineData("http://host/icons/a.b.png", "WEB", "http://host/icons", "a.b.png", "a.b", "png")>
     <InlineData("folder/plain", "WEB", "folder", "plain", "plain", "")>
     <InlineData("plain.gpx", "UNKNOWN", "", "kept", "", "kept")>
     Public Sub UriInfoSplitsFolderNameBaseAndExtension(uri As String, kind As String, folder As String, name As String, base As String, ext As String)
@@ -10,6 +10,17 @@ Public Class RulesTests
         d = "" : f = "kept" : b = "" : x = "kept" : t = ""
         LoadTable().uriInfo(uri, d, f, b, x, t)
         Assert.Equal({kind, folder, name, base, ext}, {t, d, f, b, x})
+    End Sub
+
+    <Fact>
+    Public Sub GenerateValuesRefuseLettersInTheirNumbers()
+        Dim table = LoadTable()
+        Dim value As Double, columns As Integer
+        Assert.True(table.validateLat("45", value))
+        Assert.False(table.validateLat("45a5", value))
+        Assert.False(table.validateLon("-122a5", value))
+        Assert.False(table.validateOffset("0a001", value))
+        Assert.False(table.validateColumns("a12", columns))
     End Sub
 
     <Fact>

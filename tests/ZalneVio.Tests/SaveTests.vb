@@ -15,6 +15,7 @@ Public Class SaveTests
         Dim doc = XDocument.Load(target)
         Assert.Equal("Delorme", doc.Root.@creator)
         Assert.Equal({"Campground", "Parking", "Trailhead"}, doc...<g:wpt>.<g:sym>.Select(Function(s) s.Value).ToArray())
+        Assert.Equal({"ele", "name", "cmt", "desc", "sym"}, doc...<g:wpt>.First().Elements().Select(Function(e) e.Name.LocalName).ToArray())
         Assert.Equal({"DarkRed", "Cyan"}, doc...<delorme:color>.Select(Function(s) s.Value).ToArray())
         Assert.Equal(3, doc...<g:trkpt>.Count)
         main.Close()

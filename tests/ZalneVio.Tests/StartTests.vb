@@ -24,4 +24,17 @@ Public Class StartTests
         Assert.Equal(CGPX8.Status.ERR, table.ReadXlateFile(table.FileName, log))
         Assert.Contains("Invalid Translation file", log)
     End Sub
+
+    <Fact>
+    Public Sub ReadXlateFileReadsTheTableItIsGiven()
+        Dim copy = OutFile("Other.txt")
+        File.WriteAllText(copy, File.ReadAllText(DataFile("../Default.txt")).Replace("Explorist", "Triton"))
+        Dim log As String = ""
+        Dim table As New CGPX8
+        Assert.Equal(CGPX8.Status.OK, table.ReadXlateFile(copy, log))
+        Assert.Contains("Magellan Triton", table.VendorSet)
+        Dim named As New CGPX8 With {.FileName = copy}
+        Assert.Equal(CGPX8.Status.OK, named.ReadXlateFile(named.FileName, log))
+        Assert.Contains("Magellan Triton", named.VendorSet)
+    End Sub
 End Class
