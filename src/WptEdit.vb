@@ -112,10 +112,11 @@ Public Class WptEdit
             End If
         End If
 
-        ' An empty depth becomes 0, as an empty elevation does below, and text that is not a number
-        ' is refused before the conversions.
+        ' An empty elevation or depth becomes 0 so the conversions below get a number, and text
+        ' that is not a number is refused before them.
+        If tbEle.Text.Length = 0 Then tbEle.Text = "0"
         If tbDepth.Text.Length = 0 Then tbDepth.Text = "0"
-        If Not IsNumeric(tbDepth.Text) Or (tbEle.Text.Length > 0 And Not IsNumeric(tbEle.Text)) Then
+        If Not IsNumeric(tbEle.Text) Or Not IsNumeric(tbDepth.Text) Then
             MsgBox("Elevation and depth must be numbers!")
             Exit Sub
         End If
@@ -131,13 +132,10 @@ Public Class WptEdit
             modified = True
         End If
         ' Only metric text can be compared with the stored metres; feet are handled below.
-        If Prefs.cbMetric.Checked And tbDepth.Text.Length And tbDepth.Text <> curWpt.Depth Then
+        If Prefs.cbMetric.Checked And tbDepth.Text <> curWpt.Depth Then
             curWpt.Depth = Math.Abs(CDbl(tbDepth.Text))
             modified = True
         End If
-
-        ' An empty elevation becomes 0 so the conversion below gets a number.
-        If tbEle.Text.Length = 0 Then tbEle.Text = "0"
 
         Dim depth As Double
         Dim ele As Double

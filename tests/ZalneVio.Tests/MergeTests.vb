@@ -31,25 +31,34 @@ Public Class MergeTests
         main.Close()
     End Sub
 
-    <Fact>
-    Public Sub RouteAndTrackMergeOverwritesConvertsAndRefreshesCounts()
-        Dim main = OpenInMain("delorme.gpx")
+    ''' <summary>
+    ''' Merge > DeLorme Wpt Rte Trk on the main window: runs the steps in the merge window, then
+    ''' closes it.
+    ''' </summary>
+    Private Shared Sub MergeRoutesAndTracks(main As frmXl8, steps As Action(Of MergeWRT))
         Dim merge As Action(Of Form) =
             Sub(f)
-                Dim m = DirectCast(f, MergeWRT)
-                Using New DialogAnswers(DataFile("delorme_rte.gpx"), "Yes")
-                    m.btnRteFile.PerformClick()
-                End Using
-                m.cbRte2Trk.Checked = True
-                Using New DialogAnswers(DataFile("delorme_rte.gpx"))
-                    m.btnTrack.PerformClick()
-                End Using
-                m.btnMerge.PerformClick()
-                m.Close()
+                steps(DirectCast(f, MergeWRT))
+                f.Close()
             End Sub
         Using New DialogAnswers(merge)
             main.DeLormeWptRteTrkToolStripMenuItem.PerformClick()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub RouteAndTrackMergeOverwritesConvertsAndRefreshesCounts()
+        Dim main = OpenInMain("delorme.gpx")
+        MergeRoutesAndTracks(main, Sub(m)
+                                       Using New DialogAnswers(DataFile("delorme_rte.gpx"), "Yes")
+                                           m.btnRteFile.PerformClick()
+                                       End Using
+                                       m.cbRte2Trk.Checked = True
+                                       Using New DialogAnswers(DataFile("delorme_rte.gpx"))
+                                           m.btnTrack.PerformClick()
+                                       End Using
+                                       m.btnMerge.PerformClick()
+                                   End Sub)
         Assert.Equal({"2", "4"}, {main.tbRoutes.Text, main.tbTracks.Text})
         Dim drive = main.myGPX.rteColl.Cast(Of RTE).Single(Function(r) r.Name = "Drive")
         Assert.Equal(44.2, CDbl(drive.RteWptColl(1).Loc.Lat))
@@ -63,19 +72,13 @@ Public Class MergeTests
     Public Sub RouteToTrackConversionReportsTheRoutesItCouldNotConvert()
         Dim main = OpenInMain("delorme.gpx")
         Dim shown As String = ""
-        Dim merge As Action(Of Form) =
-            Sub(f)
-                Dim m = DirectCast(f, MergeWRT)
-                m.cbRte2Trk.Checked = True
-                Using answers As New DialogAnswers(DataFile("delorme_rtetrk.gpx"))
-                    m.btnTrack.PerformClick()
-                    shown = answers.Text
-                End Using
-                m.Close()
-            End Sub
-        Using New DialogAnswers(merge)
-            main.DeLormeWptRteTrkToolStripMenuItem.PerformClick()
-        End Using
+        MergeRoutesAndTracks(main, Sub(m)
+                                       m.cbRte2Trk.Checked = True
+                                       Using answers As New DialogAnswers(DataFile("delorme_rtetrk.gpx"))
+                                           m.btnTrack.PerformClick()
+                                           shown = answers.Text
+                                       End Using
+                                   End Sub)
         Assert.Contains("Failed to add Track - duplicate name(Hill", shown)
         main.Close()
     End Sub
@@ -84,26 +87,20 @@ Public Class MergeTests
     Public Sub MergingTheSameFileTwiceFindsTheMergedRoutesAndTracksByName()
         Dim main = OpenInMain("delorme.gpx")
         Dim shown As String = ""
-        Dim merge As Action(Of Form) =
-            Sub(f)
-                Dim m = DirectCast(f, MergeWRT)
-                For Each answer In {"Yes", "OK"}
-                    Using answers As New DialogAnswers(DataFile("delorme_rte.gpx"), answer)
-                        m.btnRteFile.PerformClick()
-                        shown = answers.Text
-                    End Using
-                    m.cbRte2Trk.Checked = True
-                    Using answers As New DialogAnswers(DataFile("delorme_rte.gpx"), "OK")
-                        m.btnTrack.PerformClick()
-                        shown &= answers.Text
-                    End Using
-                    m.btnMerge.PerformClick()
-                Next
-                m.Close()
-            End Sub
-        Using New DialogAnswers(merge)
-            main.DeLormeWptRteTrkToolStripMenuItem.PerformClick()
-        End Using
+        MergeRoutesAndTracks(main, Sub(m)
+                                       For Each answer In {"Yes", "OK"}
+                                           Using answers As New DialogAnswers(DataFile("delorme_rte.gpx"), answer)
+                                               m.btnRteFile.PerformClick()
+                                               shown = answers.Text
+                                           End Using
+                                           m.cbRte2Trk.Checked = True
+                                           Using answers As New DialogAnswers(DataFile("delorme_rte.gpx"), "OK")
+                                               m.btnTrack.PerformClick()
+                                               shown &= answers.Text
+                                           End Using
+                                           m.btnMerge.PerformClick()
+                                       Next
+                                   End Sub)
         Assert.Contains("Duplicate route(s): Drive, Back", shown)
         Assert.Contains("Duplicate Track(s): Drive, Back", shown)
         Assert.Equal({"2", "4"}, {main.tbRoutes.Text, main.tbTracks.Text})
