@@ -130,7 +130,7 @@ Partial Public Class CGPX8
         Dim ExtN As String = ""    'output file name extention
         Dim Query As String = ""
         Dim save_file As String
-        Dim xb As New b With {.ca = data, .cf = Me}
+        Dim builder As New XElementBuilder With {.data = data, .gpx8 = Me}
         uriInfo(fname, Path, cname, FN, ExtN, Query)
 
         Select Case data.toVendor
@@ -152,7 +152,7 @@ Partial Public Class CGPX8
                         Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
                                                 <gpx version="1.1" creator="Delorme" xsi:schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" xmlns:delorme="http://www.delorme.com/schema/gpx_extension" xmlns="http://www.topografix.com/GPX/1/1">
                                                     <%= MyMetaData(cname, data) %>
-                                                    <%= From cWpt In data.wptColl Select xb.PlainWptToXElement(cWpt) %>
+                                                    <%= From cWpt In data.wptColl Select builder.PlainWptToXElement(cWpt) %>
                                                 </gpx>
                         'write data out
                         base.Save(save_file)
@@ -166,7 +166,7 @@ Partial Public Class CGPX8
                         Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
                                                 <gpx version="1.1" creator="Delorme" xsi:schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" xmlns:delorme="http://www.delorme.com/schema/gpx_extension" xmlns="http://www.topografix.com/GPX/1/1">
                                                     <%= MyMetaData(FN & "_Rte." & ExtN, data) %>
-                                                    <%= From route As RTE In data.rteColl Select xb.GpxxRteToXElement(route) %>
+                                                    <%= From route As RTE In data.rteColl Select builder.GpxxRteToXElement(route) %>
                                                 </gpx>
                         'write data out
                         base.Save(save_file)
@@ -178,7 +178,7 @@ Partial Public Class CGPX8
                         Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
                                                 <gpx version="1.1" creator="Delorme" xsi:schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" xmlns:delorme="http://www.delorme.com/schema/gpx_extension" xmlns="http://www.topografix.com/GPX/1/1">
                                                     <%= MyMetaData(FN & "_Trk." & ExtN, data) %>
-                                                    <%= From track As TRK In data.trkColl Select xb.GpxxTrkToXElement(track) %>
+                                                    <%= From track As TRK In data.trkColl Select builder.GpxxTrkToXElement(track) %>
                                                 </gpx>
                         'write data out
                         base.Save(save_file)
@@ -190,9 +190,9 @@ Partial Public Class CGPX8
                     Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
                                             <gpx version="1.1" creator="Delorme" xsi:schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" xmlns:delorme="http://www.delorme.com/schema/gpx_extension" xmlns="http://www.topografix.com/GPX/1/1">
                                                 <%= MyMetaData(fname, data) %>
-                                                <%= From cWpt In data.wptColl Select xb.PlainWptToXElement(cWpt) %>
-                                                <%= From route As RTE In data.rteColl Select xb.GpxxRteToXElement(route) %>
-                                                <%= From track As TRK In data.trkColl Select xb.GpxxTrkToXElement(track) %>
+                                                <%= From cWpt In data.wptColl Select builder.PlainWptToXElement(cWpt) %>
+                                                <%= From route As RTE In data.rteColl Select builder.GpxxRteToXElement(route) %>
+                                                <%= From track As TRK In data.trkColl Select builder.GpxxTrkToXElement(track) %>
                                             </gpx>
                     'write data out
                     base.Save(fname)
@@ -206,9 +206,9 @@ Partial Public Class CGPX8
                 Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
                                         <gpx creator="Garmin" version="1.1" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" xsi:schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd" xmlns="http://www.topografix.com/GPX/1/1">
                                             <%= MyMetaData(cname, data) %>
-                                            <%= From cWpt In data.wptColl Select xb.WptToXElement(cWpt) %>
-                                            <%= From route As RTE In data.rteColl Select xb.RteToXElement(route) %>
-                                            <%= From track As TRK In data.trkColl Select xb.TrkToXElement(track) %>
+                                            <%= From cWpt In data.wptColl Select builder.WptToXElement(cWpt) %>
+                                            <%= From route As RTE In data.rteColl Select builder.RteToXElement(route) %>
+                                            <%= From track As TRK In data.trkColl Select builder.TrkToXElement(track) %>
                                         </gpx>
                 'write data out
                 base.Save(fname)
@@ -223,9 +223,9 @@ Partial Public Class CGPX8
                                         <gpx xmlns:xsd="http://www.w3.org/2001/XMLSchema" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" creator="Magellan UDS library" version="1.1" schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd http://www.groundspeak.com/cache/1/0/1 http://www.groundspeak.com/cache/1/0/1/cache.xsd" xmlns="http://www.topografix.com/GPX/1/1">
                                             <name><%= fname %></name>
                                             <%= MyMetaData(fname, data) %>
-                                            <%= From cWpt In data.wptColl Select xb.WptToXElement(cWpt) %>
-                                            <%= From route As RTE In data.rteColl Select xb.RteToXElement(route) %>
-                                            <%= From track As TRK In data.trkColl Select xb.TrkToXElement(track) %>
+                                            <%= From cWpt In data.wptColl Select builder.WptToXElement(cWpt) %>
+                                            <%= From route As RTE In data.rteColl Select builder.RteToXElement(route) %>
+                                            <%= From track As TRK In data.trkColl Select builder.TrkToXElement(track) %>
                                         </gpx>
                 'write data out
                 base.Save(fname)

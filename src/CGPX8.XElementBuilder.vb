@@ -9,19 +9,15 @@ Partial Public Class CGPX8
     ''' derived from the source extensions. All Vendor specific extensions
     ''' are output under the xmlns:gpxx prefix
     ''' </summary>
-    Partial Friend Class b
+    Partial Friend Class XElementBuilder
 
 #Region "Declarations and Initialisation of members. All are set automatically and should not be addressed"
         ''' <summary>
-        ''' ca and cf must be set before any To XElement function runs, because ca.toVendor and cf
-        ''' choose and build the extensions.
+        ''' data and gpx8 must be set before any To XElement function runs, because data.toVendor
+        ''' and gpx8 choose and build the extensions.
         ''' </summary>
-        Public ca As GPXdata
-        Public cb As XNamespace
-        Public cc As XNamespace
-        Public cd As XNamespace
-        Public ce As XNamespace
-        Public cf As CGPX8
+        Public data As GPXdata
+        Public gpx8 As CGPX8
 #End Region
 #Region "Functions"
 #Region "To XElement"
@@ -36,7 +32,7 @@ Partial Public Class CGPX8
             Return _
                 <rte xmlns:gpxx="http://www.delorme.com/schema/gpx_extension">
                     <name><%= route.Name %></name>
-                    <%= cf.GetRteExt(ca.toVendor, route) %>
+                    <%= gpx8.GetRteExt(data.toVendor, route) %>
                     <%= From pt As RTEPT In route.RteWptColl
                         Select <rtept lat=<%= pt.Loc.Lat %> lon=<%= pt.Loc.Lon %>>
                                    <ele><%= pt.Ele %></ele>
@@ -53,7 +49,7 @@ Partial Public Class CGPX8
             Return _
                 <trk xmlns:gpxx="http://www.delorme.com/schema/gpx_extension">
                     <name><%= track.Name %></name>
-                    <%= cf.GetTrkExt(ca.toVendor, track) %>
+                    <%= gpx8.GetTrkExt(data.toVendor, track) %>
                     <%= From seg As TRKSEG In track.TrkSegColl
                         Select <trkseg>
                                    <%= From pt As TRKPT In seg.TrkPtColl
@@ -77,7 +73,7 @@ Partial Public Class CGPX8
                     <cmt><%= waypoint.Cmt %></cmt>
                     <desc><%= waypoint.Desc %></desc>
                     <sym><%= waypoint.XSym %></sym>
-                    <%= cf.GetWptExt(ca.toVendor, CType(waypoint, WPT)) %>
+                    <%= gpx8.GetWptExt(data.toVendor, CType(waypoint, WPT)) %>
                 </wpt>
         End Function
 
@@ -88,7 +84,7 @@ Partial Public Class CGPX8
             Return _
                 <rte>
                     <name><%= route.Name %></name>
-                    <%= cf.GetRteExt(ca.toVendor, route) %>
+                    <%= gpx8.GetRteExt(data.toVendor, route) %>
                     <%= From pt As RTEPT In route.RteWptColl
                         Select <rtept lat=<%= pt.Loc.Lat %> lon=<%= pt.Loc.Lon %>>
                                    <ele><%= pt.Ele %></ele>
@@ -101,7 +97,7 @@ Partial Public Class CGPX8
             Return _
                 <trk>
                     <name><%= track.Name %></name>
-                    <%= cf.GetTrkExt(ca.toVendor, track) %>
+                    <%= gpx8.GetTrkExt(data.toVendor, track) %>
                     <%= From seg As TRKSEG In track.TrkSegColl
                         Select <trkseg>
                                    <%= From pt As TRKPT In seg.TrkPtColl
