@@ -36,10 +36,10 @@ Partial Public Class CGPX8
             Select Case MsgBox("Is this a Lowrance Endura file?", MsgBoxStyle.YesNo, "Old GPX version encountered")
                 Case MsgBoxResult.Yes
                     If LowConvert(fname, tempTrkFile) Then 'Convert GPX V1.0 file to V1.1
-                        Dim calLow As New Lowrance
+                        Dim lowr As New Lowrance
                         ' A True result from this reader means failure. On success the code skips
                         ' the rest of the parsing, and since wptError is still 0 it returns OK.
-                        If calLow.readGPX(gpxDoc, data, Me, tempTrkFile) = True Then
+                        If lowr.readGPX(gpxDoc, data, Me, tempTrkFile) = True Then
                             MsgBox("Error Reading Lowrance file - Aborting...", MsgBoxStyle.Critical, "GPSxl8r - readGPX")
                             readGPX = Status.ERR
                             Exit Function

@@ -126,12 +126,12 @@ Partial Public Class CGPX8
         Dim cnt As Integer = 0
         Dim Path As String = ""    'output file's parent directory
         Dim cname As String = ""   'output file's name
-        Dim FN As String = ""      'output file name
+        Dim baseName As String = ""   'output file's name without extension
         Dim ExtN As String = ""    'output file name extention
-        Dim Query As String = ""
+        Dim uriType As String = ""
         Dim save_file As String
         Dim builder As New XElementBuilder With {.data = data, .gpx8 = Me}
-        uriInfo(fname, Path, cname, FN, ExtN, Query)
+        uriInfo(fname, Path, cname, baseName, ExtN, uriType)
 
         Select Case data.toVendor
             ' write GPX as per vendor - -  - - - - - - - - - - - - - - - - - - - - - 
@@ -146,7 +146,7 @@ Partial Public Class CGPX8
                         ' only when its collection has entries, and fname itself is not written.
                         ' E.g. C:\gps\trip.gpx yields C:\gps\trip_Wpt.gpx, trip_Rte.gpx and
                         ' trip_Trk.gpx.
-                        save_file = Path & "\" & FN & "_Wpt." & ExtN
+                        save_file = Path & "\" & baseName & "_Wpt." & ExtN
                         log = "Writing GPX Waypoint file " & save_file & " as DeLorme" & vbCrLf
                         'open new document with our root xml
                         Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
@@ -160,24 +160,24 @@ Partial Public Class CGPX8
                     If data.rteColl.Count Then
                         ' Route and track files put their own file name in the metadata, while the
                         ' waypoint file uses cname.
-                        save_file = Path & "\" & FN & "_Rte." & ExtN
+                        save_file = Path & "\" & baseName & "_Rte." & ExtN
                         log += "Writing GPX Route file as DeLorme" & vbCrLf
                         'open new document with our root xml
                         Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
                                                 <gpx version="1.1" creator="Delorme" xsi:schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" xmlns:delorme="http://www.delorme.com/schema/gpx_extension" xmlns="http://www.topografix.com/GPX/1/1">
-                                                    <%= MyMetaData(FN & "_Rte." & ExtN, data) %>
+                                                    <%= MyMetaData(baseName & "_Rte." & ExtN, data) %>
                                                     <%= From route As RTE In data.rteColl Select builder.GpxxRteToXElement(route) %>
                                                 </gpx>
                         'write data out
                         base.Save(save_file)
                     End If
                     If data.trkColl.Count Then
-                        save_file = Path & "\" & FN & "_Trk." & ExtN
+                        save_file = Path & "\" & baseName & "_Trk." & ExtN
                         log += "Writing GPX Track file as DeLorme" & vbCrLf
                         'open new document with our root xml
                         Dim base As XDocument = <?xml version="1.0" encoding="UTF-8" standalone="no"?>
                                                 <gpx version="1.1" creator="Delorme" xsi:schemaLocation="http://www.topografix.com/GPX/1/1 http://www.topografix.com/GPX/1/1/gpx.xsd" xmlns:xsi="http://www.w3.org/2001/XMLSchema-instance" xmlns:delorme="http://www.delorme.com/schema/gpx_extension" xmlns="http://www.topografix.com/GPX/1/1">
-                                                    <%= MyMetaData(FN & "_Trk." & ExtN, data) %>
+                                                    <%= MyMetaData(baseName & "_Trk." & ExtN, data) %>
                                                     <%= From track As TRK In data.trkColl Select builder.GpxxTrkToXElement(track) %>
                                                 </gpx>
                         'write data out

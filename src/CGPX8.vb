@@ -54,7 +54,7 @@ Partial Public Class CGPX8
             Return mGroupSet - 1
         End Get
 
-        Set(PersonName As Object)
+        Set(value As Object)
         End Set
     End Property
 
@@ -131,7 +131,7 @@ Partial Public Class CGPX8
     End Function
     Public Function ReadXlateFile(ByVal fname As String, ByRef log As String) As CGPX8.Status
 
-        Dim x As Integer
+        Dim problems As Integer
         Dim field As String  'current name/value unit from CSV file
         Dim i As Integer     'Column count
         Dim parts() As String   'set of name/value pairs
@@ -139,7 +139,7 @@ Partial Public Class CGPX8
         log = ""
         j = 0
         If Not FileIO.FileSystem.FileExists(fname) Then
-            x += 1
+            problems += 1
             log = "Translation file(" & fname & ") not found!"
             Return CGPX8.Status.ERR
         End If
@@ -195,9 +195,9 @@ Partial Public Class CGPX8
                     Next
                     j += 1
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
-                    ' Skipped lines are counted in x and turn the result into WARN.
+                    ' Skipped lines are counted in problems and turn the result into WARN.
                     log &= "Line " & ex.Message & "is not valid and will be skipped" & vbCrLf
-                    x += 1
+                    problems += 1
                 End Try
 
             End While
@@ -243,7 +243,7 @@ Partial Public Class CGPX8
         ReDim mVendorList(LastSet)
         buildSetList(mVendorList)
 
-        If x <> 0 Then
+        If problems <> 0 Then
             Return CGPX8.Status.WARN
         End If
         Return CGPX8.Status.OK

@@ -29,8 +29,8 @@ Public Class CKML
         Dim Fscale As Single = My.Settings.KML_Icon_Scale
         Dim fdir As String = ""
         Dim fnam As String = ""
-        Dim ftyp As String = ""
-        Dim fpat As String = ""
+        Dim fbase As String = ""
+        Dim fext As String = ""
         Dim sep As String = "/"
         Dim scheme As String = ""
 
@@ -83,7 +83,7 @@ Public Class CKML
                         kml_icons = My.Settings.KML_Icons_Google
                     Case Else
                         kml_icons = My.Settings.KML_Icons_User
-                        gpx8.uriInfo(kml_icons, fdir, fnam, ftyp, fpat, scheme)
+                        gpx8.uriInfo(kml_icons, fdir, fnam, fbase, fext, scheme)
                         ' With a coloured icon set the tint is white, which keeps the icon image's
                         ' own colours and applies only the opacity. The icons then come from a
                         ' folder named after the track colour setting under the user icon base.
@@ -122,7 +122,7 @@ Public Class CKML
 
                 ' fnam was last set from the icon path. Parsing the output file name again here
                 ' makes the document name come from the output file.
-                gpx8.uriInfo(fname, fdir, fnam, ftyp, fpat, scheme)
+                gpx8.uriInfo(fname, fdir, fnam, fbase, fext, scheme)
 
                 ' The embedded expressions run top to bottom as this literal is built. Each
                 ' kmlStyle pass adds 1 to count, so the n, h and map passes give the k-th waypoint
@@ -186,8 +186,8 @@ Public Class CKML
 
         Dim fdir As String = ""
         Dim fnam As String = ""
-        Dim ftyp As String = ""
-        Dim fpat As String = ""
+        Dim fbase As String = ""
+        Dim fext As String = ""
         Dim scheme As String = ""
 
         ' With points turned off, a placeholder element is returned and count is not advanced.
@@ -195,7 +195,7 @@ Public Class CKML
             Return <void xmlns="http://www.opengis.net/kml/2.2"/>
         End If
 
-        gpx8.uriInfo(sym, fdir, fnam, ftyp, fpat, scheme)
+        gpx8.uriInfo(sym, fdir, fnam, fbase, fext, scheme)
         count = count + 1
         Select Case i_style
             Case "n"
@@ -337,16 +337,16 @@ Public Class CKML
     Public Sub sortData(ByRef data As GPXdata, ByRef WA As Array)
         Dim i As Integer = 0
         Dim insort As Boolean = True
-        Dim alwa As Boolean = True
+        Dim inReverse As Boolean = True
         ' One pass copies the waypoints and records whether names never fall (insort) or never
-        ' rise (alwa). The sort settings below use these flags to skip work when the order already
-        ' fits. Equal neighbouring names clear neither flag.
+        ' rise (inReverse). The sort settings below use these flags to skip work when the order
+        ' already fits. Equal neighbouring names clear neither flag.
         For Each wpt As WPT In data.wptColl
             If i > 0 Then
                 If (wpt.Name < WA(i - 1).Name) Then
                     insort = False
                 ElseIf (wpt.Name > WA(i - 1).Name) Then
-                    alwa = False
+                    inReverse = False
                 End If
             End If
             WA(i) = wpt
@@ -360,7 +360,7 @@ Public Class CKML
         ElseIf My.Settings.KML_PMS_Z2A Then
             ' An already descending list needs nothing. Otherwise an ascending sort is reversed,
             ' e.g. A, C, B becomes A, B, C and then C, B, A.
-            If Not alwa Then
+            If Not inReverse Then
                 If Not insort Then
                     Array.Sort(WA)
                 End If

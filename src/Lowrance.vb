@@ -30,52 +30,50 @@ Public Class Lowrance
             Return True
         End If
 
-        Dim Q6 = gpxIn.<gpx>
-
         Dim waypt As WPT
 
-        For Each p6 In Q6.<wpt>
+        For Each xWpt In gpxIn.<gpx>.<wpt>
             wptCount = wptCount + 1
             ' Elevations strictly between -1 and 1 become 0, and the change is written into the
             ' loaded document that the caller also holds through gpxIn.
-            If CDbl(p6.<ele>.Value) < 1 And _
-                CDbl(p6.<ele>.Value) > -1 Then
-                p6.<ele>.Value = 0
+            If CDbl(xWpt.<ele>.Value) < 1 And _
+                CDbl(xWpt.<ele>.Value) > -1 Then
+                xWpt.<ele>.Value = 0
             End If
 
             ' CDbl parses with the current culture, and a value it cannot convert throws out of
             ' readGPX instead of returning True.
-            waypt = New WPT(p6.<name>.Value, _
-                          CDbl(p6.@lat), _
-                          CDbl(p6.@lon), _
-                          CDbl(p6.<ele>.Value), _
-                          p6.<sym>.Value, _
-                          p6.<cmt>.Value)
+            waypt = New WPT(xWpt.<name>.Value, _
+                          CDbl(xWpt.@lat), _
+                          CDbl(xWpt.@lon), _
+                          CDbl(xWpt.<ele>.Value), _
+                          xWpt.<sym>.Value, _
+                          xWpt.<cmt>.Value)
             ' A count of zero is False, so desc falls back to cmt when the element is absent.
-            If p6.<desc>.Count Then
-                waypt.Desc = p6.<desc>.Value
+            If xWpt.<desc>.Count Then
+                waypt.Desc = xWpt.<desc>.Value
             Else
-                waypt.Desc = p6.<cmt>.Value
+                waypt.Desc = xWpt.<cmt>.Value
             End If
-            If p6.<depth>.Count Then
-                waypt.Depth = p6.<depth>.Value
+            If xWpt.<depth>.Count Then
+                waypt.Depth = xWpt.<depth>.Value
             Else
                 waypt.Depth = 0
             End If
             waypt.DispMode = "SymbolAndName"
             ' Only a waypoint with a category goes through the category and type conversion.
-            If p6.<extensions>.<endura:waypoint>.<endura:category>.Count Then
-                Dim c As Integer = CInt(p6.<extensions>.<endura:waypoint>.<endura:category>.Value)
-                Dim t As Integer = CInt(p6.<extensions>.<endura:waypoint>.<endura:type>.Value)
+            If xWpt.<extensions>.<endura:waypoint>.<endura:category>.Count Then
+                Dim c As Integer = CInt(xWpt.<extensions>.<endura:waypoint>.<endura:category>.Value)
+                Dim t As Integer = CInt(xWpt.<extensions>.<endura:waypoint>.<endura:type>.Value)
                 waypt.Sym = gpx8.Low_Sym(c, t)
             End If
             Try
                 ' Collection keys must be unique, so a later waypoint whose name matches an
                 ' earlier one, compared without case, is silently dropped and the first is kept.
-                data.wptColl.Add(waypt, p6.<name>.Value)
+                data.wptColl.Add(waypt, xWpt.<name>.Value)
             Catch ex As Exception
             End Try
-        Next p6
+        Next xWpt
         Return False
     End Function
 
@@ -183,11 +181,11 @@ Public Class Lowrance
         Return CGPX8.Status.OK
     End Function
 
-    Public Function LowWptExt(ByRef data As CGPX8, ByVal w As WPT) As XElement
+    Public Function LowWptExt(ByRef gpx8 As CGPX8, ByVal w As WPT) As XElement
         ' Both start at 0 and are written as they stand if GetEnduraSym leaves them unchanged.
         Dim ncat As String = "0"
         Dim ntyp As String = "0"
-        data.GetEnduraSym(w, ncat, ntyp)
+        gpx8.GetEnduraSym(w, ncat, ntyp)
 
         Return <extensions>
                    <endura:waypoint>

@@ -61,7 +61,7 @@ Public Class MergeWpt
 
     Private Sub btnMergeFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMergeFile.Click
         Dim returnValue As System.Windows.Forms.DialogResult
-        Dim mergeFile As String = ""
+        Dim mergeMsg As String = ""
         ' Replaced before the dialog opens, so earlier merge data is dropped even if the user
         ' cancels.
         Me.mergeGPX = New GPXdata
@@ -72,13 +72,12 @@ Public Class MergeWpt
             tbMergeFile.Text = OFD.FileName
             btnCheckSet.Enabled = False
             btnMergeSet.Enabled = False
-            Dim retval = Xdata.readGPX(mergeGPX, tbMergeFile.Text, mergeFile)
-            ' WARN only informs and the load goes on. Any other status besides OK stops here, and
-            ' mergeFile holds the message text.
+            Dim retval = Xdata.readGPX(mergeGPX, tbMergeFile.Text, mergeMsg)
+            ' WARN only informs and the load goes on. Any other status besides OK stops here.
             If retval = CGPX8.Status.WARN Then
-                MsgBox(mergeFile, MsgBoxStyle.Information)
+                MsgBox(mergeMsg, MsgBoxStyle.Information)
             ElseIf Not retval = CGPX8.Status.OK Then
-                MsgBox(mergeFile, MsgBoxStyle.Exclamation)
+                MsgBox(mergeMsg, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             'copy gpx data into temporary data structure
@@ -102,7 +101,7 @@ Public Class MergeWpt
         'Does dupe Wpt names check 
         Dim ln As Integer = 0
         Dim dupStr As String = ""
-        Dim retAnsver As MsgBoxResult
+        Dim retAnswer As MsgBoxResult
         Dim replaceDup As Boolean = False
 
         For Each wpt In mergeGPX.wptColl 'check for dupe names
@@ -127,11 +126,11 @@ Public Class MergeWpt
         ' out.
         If dupStr.Length Then 'Duplicate names exist
             If My.Settings.WPTdupAsk Then
-                retAnsver = MsgBox(dupStr + "Do you want to OverWrite?", MsgBoxStyle.YesNoCancel, "Duplicate Waypoint names found:")
-                If retAnsver = MsgBoxResult.Cancel Then
+                retAnswer = MsgBox(dupStr + "Do you want to OverWrite?", MsgBoxStyle.YesNoCancel, "Duplicate Waypoint names found:")
+                If retAnswer = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
-                If retAnsver = MsgBoxResult.Yes Then
+                If retAnswer = MsgBoxResult.Yes Then
                     replaceDup = True
                 End If
             ElseIf My.Settings.WPTdupReplace Then
@@ -142,17 +141,17 @@ Public Class MergeWpt
         ' Symbols are mapped through the symbol row: its name in the merge set, then the name of
         ' that row in the existing set.
         If existingGPX.fromSet <> mergeGPX.currentToSet Then 'doing translate, make sure user knows about it
-            retAnsver = MsgBox("Merged waypoints will be translated to current 'From Set' !" + vbCrLf + "Have you verified input set and want to continue?", MsgBoxStyle.YesNo)
-            If retAnsver = MsgBoxResult.No Then
+            retAnswer = MsgBox("Merged waypoints will be translated to current 'From Set' !" + vbCrLf + "Have you verified input set and want to continue?", MsgBoxStyle.YesNo)
+            If retAnswer = MsgBoxResult.No Then
                 Exit Sub
             End If
             Dim NewSymIdx As Integer
-            Dim dummy As Boolean
+            Dim symTranslated As Boolean
             For Each wpt In mergeGPX.wptColl
                 NewSymIdx = Xdata.FindSymbolRow(wpt.sym, mergeGPX.currentToSet, CGPX8.SYMtype.WAYPOINT)
-                wpt.Sym = Xdata.FindSymbolName(NewSymIdx, existingGPX.fromSet, dummy)
+                wpt.Sym = Xdata.FindSymbolName(NewSymIdx, existingGPX.fromSet, symTranslated)
                 ' The flag counts waypoints whose symbol was replaced differently.
-                If dummy Then
+                If symTranslated Then
                     mergeGPX.translated += 1 'count no. times replaced differently
                 End If
             Next

@@ -23,16 +23,16 @@ Public Class Prefs
         Return Color.FromName(cname)
     End Function
     Private Sub lbPathColor_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbPathColor.SelectedIndexChanged
-        Dim tmp1 As String
-        Dim tmp2 As String = ""
+        Dim colorName As String
+        Dim invColorName As String = ""
         ' Needs cgpx, so LoadColors must run before the list can be used. Clearing the list
         ' leaves no selection, and there is nothing to show then.
         If lbPathColor.SelectedIndex < 0 Then Exit Sub
-        tmp1 = lbPathColor.Items(lbPathColor.SelectedIndex).ToString
-        tbShowPathColor.BackColor = ColorSwap(tmp1)
+        colorName = lbPathColor.Items(lbPathColor.SelectedIndex).ToString
+        tbShowPathColor.BackColor = ColorSwap(colorName)
 
-        cgpx.getBGR(tmp1, tmp2)
-        tbShowInvColor.BackColor = ColorSwap(tmp2)
+        cgpx.getBGR(colorName, invColorName)
+        tbShowInvColor.BackColor = ColorSwap(invColorName)
 
     End Sub
     ''' <summary>

@@ -183,7 +183,7 @@ Public Class ValidateSet
         End If
 
     End Sub
-    Private Sub mtbColSpace_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbCol.LostFocus
+    Private Sub tbCol_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbCol.LostFocus
         Dim floatCol As Double
 
         If (gpxGen.validateOffset(tbCol.Text, floatCol)) = False Then

@@ -10,7 +10,7 @@ Public Class frmXl8
     Private DataEdited As Boolean = False
     Private Sub buildSetLists()
         Dim str As String
-        Dim tmp As Integer
+        Dim setIndex As Integer
         FromOffset = -1 'initialize to uninitia
         lbFromSet.Items.clear()
         lbToSet.Items.clear()
@@ -19,11 +19,11 @@ Public Class frmXl8
                 ' Only the first match sets FromOffset, so entry 0 of lbFromSet maps to it. With
                 ' vendor "Unknown" every set is listed and FromOffset ends at 0. With no match it
                 ' stays -1.
-                If FromOffset < 0 Then FromOffset = tmp
+                If FromOffset < 0 Then FromOffset = setIndex
                 lbFromSet.Items.Add(str)
             End If
             lbToSet.Items.Add(str)
-            tmp += 1
+            setIndex += 1
         Next
         ' A saved ToSet beyond cgpx8.LastSet is reset to 1 before it is used as a list index.
         If (My.Settings.ToSet > cgpx8.LastSet) Then My.Settings.ToSet = 1 'The left is "sacred" match to code in CGPXl8r.readXlateFile
@@ -205,22 +205,22 @@ Public Class frmXl8
     End Sub
 
     Private Sub buildLV(ByVal initial As Boolean)
-        Dim tSym As Object
+        Dim wpt As Object
         Dim row As Integer = 0
         Dim str As String
         lvWpts.Items.clear()
         ' Members are late-bound on Object, which needs Option Strict Off.
-        For Each tSym In myGPX.wptColl
+        For Each wpt In myGPX.wptColl
             ' row follows the item just added, so cells land on the right row. Their order must
             ' match chName, chExisting, chTrans and chComment.
-            lvWpts.Items.Add(tSym.name)
-            lvWpts.Items(row).SubItems.Add(tSym.Sym)
+            lvWpts.Items.Add(wpt.name)
+            lvWpts.Items(row).SubItems.Add(wpt.Sym)
             If Not initial Then
-                lvWpts.Items(row).SubItems.Add(tSym.XSym)
+                lvWpts.Items(row).SubItems.Add(wpt.XSym)
             Else
                 lvWpts.Items(row).SubItems.Add("")
             End If
-            lvWpts.Items(row).SubItems.Add(tSym.Cmt)
+            lvWpts.Items(row).SubItems.Add(wpt.Cmt)
             row += 1
         Next
     End Sub
@@ -273,7 +273,7 @@ Public Class frmXl8
         If lvWpts.SelectedIndices.Count = 0 Then Exit Sub
         Dim row As Integer = lvWpts.SelectedIndices(0)
         ' wptColl is keyed by waypoint name, which is the item text of the row.
-        Dim sym As WPT = DirectCast(myGPX.wptColl(lvWpts.Items(row).Text), WPT)
+        Dim wpt As WPT = DirectCast(myGPX.wptColl(lvWpts.Items(row).Text), WPT)
         Dim ret As DialogResult
         WptEdit.LoadWpt(DirectCast(myGPX.wptColl(lvWpts.Items(row).Text), WPT), myGPX)
         ret = WptEdit.ShowDialog(Me) 'Leaves formReturn with new status of what happened on Wpt Edit window
@@ -289,10 +289,10 @@ Public Class frmXl8
                 ' Clearing SubItems also drops the name cell, so Text is set again before the
                 ' other three cells are added in column order.
                 lvWpts.Items(row).SubItems.Clear()
-                lvWpts.Items(row).Text = sym.Name
-                lvWpts.Items(row).SubItems.Add(sym.Sym)
-                lvWpts.Items(row).SubItems.Add(sym.XSym)
-                lvWpts.Items(row).SubItems.Add(sym.Cmt)
+                lvWpts.Items(row).Text = wpt.Name
+                lvWpts.Items(row).SubItems.Add(wpt.Sym)
+                lvWpts.Items(row).SubItems.Add(wpt.XSym)
+                lvWpts.Items(row).SubItems.Add(wpt.Cmt)
                 DataEdited = True
             Case "MODIFIED"
                 DataEdited = True
