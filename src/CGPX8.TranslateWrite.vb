@@ -60,7 +60,7 @@ Partial Public Class CGPX8
         Dim noxlat As Integer
         ' Row 0 of the symbol table holds each set's vendor name, and writeGPX selects its output
         ' format by this value.
-        data.toVendor = FindSymbolName(0, toSet, Xlated)
+        data.toVendor = FindSymbolName(mVendorLine, toSet, Xlated)
         For Each track In data.trkColl
             ' bring in all the tracks, convert with symbols
             symRow = FindSymbolRow(track.Color, fromSet, SYMtype.TRACK)

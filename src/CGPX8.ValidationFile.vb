@@ -27,7 +27,7 @@ Partial Public Class CGPX8
         sym_count = 0
 
         'first we need to know how many symbol and allocate array to be sorted
-        For row = 3 To mDefRteColorLine - 1
+        For row = mSymStart To mDefRteColorLine - 1
             'get the new wpt symbol and name
             sym_tmp = mTable(row)(valGPX.toSet)
             If ((sym_tmp.Length > 0) And (sym_tmp.StartsWith("_") = False)) Then
@@ -40,7 +40,7 @@ Partial Public Class CGPX8
         sym_cnt = 0
         ' This filter must match the counting pass above, or sym_array is overrun or left with
         ' empty slots.
-        For row = 3 To mDefRteColorLine - 1
+        For row = mSymStart To mDefRteColorLine - 1
             'get the new wpt symbol and name
             sym_tmp = mTable(row)(valGPX.toSet)
             If ((sym_tmp.Length > 0) And (sym_tmp.StartsWith("_") = False)) Then
@@ -57,7 +57,7 @@ Partial Public Class CGPX8
         'now add waypoints
         For sym_c = -1 To sym_count - 1
             If sym_c < 0 Then
-                sym_tmp = mTable(2)(valGPX.toSet)
+                sym_tmp = mTable(mDefaultLine)(valGPX.toSet)
             Else
                 sym_tmp = sym_array(sym_c)
             End If

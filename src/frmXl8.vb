@@ -51,9 +51,9 @@ Public Class frmXl8
         tbXfile.Text = cgpx8.FileName
         retSt = cgpx8.ReadXlateFile(tbXfile.Text, reason)
         If (retSt = CGPX8.Status.ERR) Then
-            MsgBox("Error reading translation file" & Chr(13) & Chr(10) & reason, MsgBoxStyle.Information)
+            MsgBox("Error reading translation file" & vbCrLf & reason, MsgBoxStyle.Information)
         ElseIf (retSt <> CGPX8.Status.OK) Then
-            MsgBox("Warnings found in translation file" & Chr(13) & Chr(10) & reason, MsgBoxStyle.Exclamation)
+            MsgBox("Warnings found in translation file" & vbCrLf & reason, MsgBoxStyle.Exclamation)
         End If
         ' The validation and low-level loads run after the translation file has been read.
         ValidateSet.LoadGen(cgpx8, ckml)
@@ -120,7 +120,7 @@ Public Class frmXl8
         ' A non-OK status only shows the notes. The list is still refreshed with whatever was
         ' translated.
         If (cgpx8.transGPX(myGPX, myGPX.fromSet, myGPX.toSet, reason) <> CGPX8.Status.OK) Then
-            MsgBox("Translation Notes:" & Chr(13) & Chr(10) & reason)
+            MsgBox("Translation Notes:" & vbCrLf & reason)
         End If
         buildLV(False)
         ' Restoring by row index works because buildLV re-adds the same waypoints in the same
@@ -306,9 +306,9 @@ Public Class frmXl8
     Friend Sub formRtn(ByVal status As String, ByVal log As String)
         Select Case status
             Case "WARN"
-                MsgBox("Warnings from form:" & Chr(13) & Chr(10) & log, MsgBoxStyle.Critical)
+                MsgBox("Warnings from form:" & vbCrLf & log, MsgBoxStyle.Critical)
             Case "ERROR"
-                MsgBox("Errors on form:" & Chr(13) & Chr(10) & log, MsgBoxStyle.Exclamation)
+                MsgBox("Errors on form:" & vbCrLf & log, MsgBoxStyle.Exclamation)
         End Select
         formLog = log
         formReturn = status
@@ -344,9 +344,9 @@ Public Class frmXl8
         Dim retStr As String = ""
         ret = cgpx8.checkSet(myGPX, myGPX.fromSet, retStr)
         If (ret <> 0) Then
-            MsgBox("The following " & ret & " symbols were not found in selected FROM set for this file." & Chr(13) & Chr(10) & "Translation may not be correct!" & Chr(13) & Chr(10) & retStr)
+            MsgBox("The following " & ret & " symbols were not found in selected FROM set for this file." & vbCrLf & "Translation may not be correct!" & vbCrLf & retStr)
         Else
-            MsgBox("Test - passed" & Chr(13) & Chr(10) & "All symbols in this file are in selected from set")
+            MsgBox("Test - passed" & vbCrLf & "All symbols in this file are in selected from set")
         End If
     End Sub
 
