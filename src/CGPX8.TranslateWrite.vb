@@ -55,7 +55,6 @@ Partial Public Class CGPX8
     Function transGPX(ByRef data As GPXdata, ByVal fromSet As Integer, ByVal toSet As Integer, ByRef log As String) As Status
         Dim symRow As Integer
         Dim results As String = ""
-        Dim warn As Boolean = False
         Dim Xlated As Boolean
         Dim noxlat As Integer
         ' Row 0 of the symbol table holds each set's vendor name, and writeGPX selects its output
@@ -123,7 +122,6 @@ Partial Public Class CGPX8
     Function writeGPX(ByVal data As GPXdata, ByVal fname As String, ByRef log As String) As Status
         ' Output format follows data.toVendor, set by transGPX. uriInfo splits fname into
         ' directory, base name and extension for the split DeLorme files.
-        Dim cnt As Integer = 0
         Dim Path As String = ""    'output file's parent directory
         Dim cname As String = ""   'output file's name
         Dim baseName As String = ""   'output file's name without extension

@@ -374,7 +374,7 @@ Partial Public Class CGPX8
         Next
         ' Untranslated entries are matched exactly, case included, unlike the case-insensitive
         ' first pass.
-        Dim untranslated As New String(CType("_" & symbol, Char()))
+        Dim untranslated As String = "_" & symbol
         For i = lowlimit To uplimit
             If mTable(i)(fromSetNum) = untranslated Then
                 Return (i)

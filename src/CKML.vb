@@ -26,7 +26,6 @@ Public Class CKML
         Dim rw As String
         Dim tw As String
         Dim kml_icons As String
-        Dim Fscale As Single = My.Settings.KML_Icon_Scale
         Dim fdir As String = ""
         Dim fnam As String = ""
         Dim fbase As String = ""
@@ -173,7 +172,7 @@ Public Class CKML
     ''' without adding any text to the document.
     ''' </summary>
     Public Function resetI(ByRef reset As Single) As String
-        reset = CSng(0)
+        reset = 0
         Return ""
     End Function
     Public Function kmlStyle(ByRef gpx8 As ZalneVio.CGPX8, _

@@ -5,17 +5,13 @@ Module GPXCodeFile
     ''' </summary>
     Public Function Meters2Feet(ByVal m As Double) As Double
 
-        Dim flt As Double
-        flt = Math.Round(m * 3.28084)
-        Return flt
+        Return Math.Round(m * 3.28084)
 
     End Function
 
     Public Function Feet2Meters(ByVal f As Double) As Double
 
-        Dim mtr As Double
-        mtr = f / 3.28084
-        Return mtr
+        Return f / 3.28084
 
     End Function
 

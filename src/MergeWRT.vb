@@ -278,8 +278,6 @@ Public Class MergeWRT
     ''' already exists is replaced only when overwrite is set.
     ''' </summary>
     Private Sub btnMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMerge.Click
-        Dim errmsg As String = ""
-        Dim msg As String = ""
         If Not rteGPX Is Nothing Then
             For Each rte In rteGPX.rteColl
                 If existingGPX.rteColl.Contains(rte.name) Then

@@ -207,7 +207,6 @@ Public Class frmXl8
     Private Sub buildLV(ByVal initial As Boolean)
         Dim wpt As Object
         Dim row As Integer = 0
-        Dim str As String
         lvWpts.Items.clear()
         ' Members are late-bound on Object, which needs Option Strict Off.
         For Each wpt In myGPX.wptColl
@@ -275,7 +274,7 @@ Public Class frmXl8
         ' wptColl is keyed by waypoint name, which is the item text of the row.
         Dim wpt As WPT = DirectCast(myGPX.wptColl(lvWpts.Items(row).Text), WPT)
         Dim ret As DialogResult
-        WptEdit.LoadWpt(DirectCast(myGPX.wptColl(lvWpts.Items(row).Text), WPT), myGPX)
+        WptEdit.LoadWpt(wpt, myGPX)
         ret = WptEdit.ShowDialog(Me) 'Leaves formReturn with new status of what happened on Wpt Edit window
         ' formReturn is set by the edit form through formRtn before ShowDialog returns.
         Select Case formReturn
@@ -319,10 +318,8 @@ Public Class frmXl8
     End Sub
 
     Private Sub WptMergeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WaypointToolStripMenuItem.Click
-        Dim reason As String = ""
         Dim wptCnt As Integer
         Dim ret As DialogResult
-        Dim modFlag As Boolean = False
         wptCnt = myGPX.wptColl.Count
         myGPX.fromSet = lbFromSet.SelectedIndex + FromOffset
         lbFromSet.Enabled = False
