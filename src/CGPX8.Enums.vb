@@ -1,6 +1,5 @@
 Imports System.io
 Imports System.Math
-Imports mshtml
 Imports ZalneVio.CGPX8
 Imports System.Xml.Serialization
 

@@ -1,7 +1,5 @@
 Imports System.Math
-Imports MVP = ZalneVio.CMapCoordinate
 Imports System.Text.RegularExpressions
-Imports ZalneVio.MapConverts.MapConverts
 
 Partial Public Class CGPX8
 
