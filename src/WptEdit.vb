@@ -18,14 +18,14 @@ Public Class WptEdit
     ''' </summary>
     Public Property dispEle() As Double
         Get
-            If Prefs.cbMetric.Checked Then
+            If My.Settings.Metric Then
                 dispEle = tbEle.Text       ' Units are metric
             Else
                 dispEle = GPXCodeFile.Feet2Meters(tbEle.Text)   ' US Standard
             End If
         End Get
         Set(ByVal e As Double)
-            If Not Prefs.cbMetric.Checked Then
+            If Not My.Settings.Metric Then
                 tbEle.Text = Math.Round(GPXCodeFile.Meters2Feet(e))   ' US Standard
             Else
                 tbEle.Text = e       ' Units are metric
@@ -50,7 +50,7 @@ Public Class WptEdit
         lbXSym.Items.Clear()
     End Sub
     Public Sub xdispEle(ByVal e As Double)
-        If Not Prefs.cbMetric.Checked Then
+        If Not My.Settings.Metric Then
             e = e       ' Units are metric
         End If
 
@@ -72,7 +72,7 @@ Public Class WptEdit
         in_ele = curWpt.Ele
         in_depth = curWpt.Depth
 
-        If Prefs.cbMetric.Checked Then
+        If My.Settings.Metric Then
             tbEle.Text = in_ele
             tbDepth.Text = in_depth
             lblEleUnits.Text = "Meters"
@@ -132,14 +132,14 @@ Public Class WptEdit
             modified = True
         End If
         ' Only metric text can be compared with the stored metres; feet are handled below.
-        If Prefs.cbMetric.Checked And tbDepth.Text <> curWpt.Depth Then
+        If My.Settings.Metric And tbDepth.Text <> curWpt.Depth Then
             curWpt.Depth = Math.Abs(CDbl(tbDepth.Text))
             modified = True
         End If
 
         Dim depth As Double
         Dim ele As Double
-        If Prefs.cbMetric.Checked Then
+        If My.Settings.Metric Then
             ele = tbEle.Text
             depth = tbDepth.Text
         Else

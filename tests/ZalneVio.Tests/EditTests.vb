@@ -80,12 +80,15 @@ Public Class EditTests
         Assert.Contains("Elevation and depth must be numbers!", EditRow(main, 0, Sub(w) w.tbEle.Text = "high"))
         EditRow(main, 0, Sub(w) w.tbDepth.Text = "")
         Assert.Equal(0.0, CDbl(camp.Depth))
-        Dim prefs = App.MyProject.Forms.Prefs
-        prefs.cbMetric.Checked = True
+        ' The saved unit rules the editor, with no Preferences window open.
+        Settings.Metric = True
         Try
-            EditRow(main, 0, Sub(w) w.tbDepth.Text = "-5")
+            EditRow(main, 0, Sub(w)
+                                 Assert.Equal({"120.5", "Meters"}, {w.tbEle.Text, w.lblEleUnits.Text})
+                                 w.tbDepth.Text = "-5"
+                             End Sub)
         Finally
-            prefs.cbMetric.Checked = False
+            Settings.Metric = False
         End Try
         Assert.Equal(5.0, CDbl(camp.Depth))
         main.Close()
